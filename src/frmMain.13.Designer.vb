@@ -1,0 +1,62 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents stp_TCP As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents nud_mbc84_Rueck As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Hinweis As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc89_Version As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc89_SW_2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc89_Dot As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc89_SW_1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc89_Version As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc89_Mapping As System.Windows.Forms.GroupBox
+    Friend WithEvents clb_mbc89_Mapping As System.Windows.Forms.CheckedListBox
+    Friend WithEvents gb_mbc89_Keyboard As System.Windows.Forms.GroupBox
+    Friend WithEvents clb_mbc89_D As System.Windows.Forms.CheckedListBox
+    Friend WithEvents clb_mbc89_C As System.Windows.Forms.CheckedListBox
+    Friend WithEvents clb_mbc89_B As System.Windows.Forms.CheckedListBox
+    Friend WithEvents clb_mbc89_A As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbl_mbc89_D As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc89_C As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc89_B As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc89_A As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc89_keyboard_nr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents pb_mbc89_keyboard As System.Windows.Forms.PictureBox
+    Friend WithEvents txt_mbc89_alt As System.Windows.Forms.TextBox
+    Friend WithEvents btn_mbc89_Loks As System.Windows.Forms.Button
+    Friend WithEvents tm_Update As System.Windows.Forms.Timer
+    Friend WithEvents lbl_mbc89_Basisadresse As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc89_basis As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gb_mbc89_Basisadresse As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_mbc85_bis As System.Windows.Forms.Label
+    Friend WithEvents txt_mbc85_kontakt2cs2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_mbc85_kontakt1cs2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_mbc85_Kontakte As System.Windows.Forms.Label
+    Friend WithEvents txt_mbc85_BusNr As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_mbc85_BusNr As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P08 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P08 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P08a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P04 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P04 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P04a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P07 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P07 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P07a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P03 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P03 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P03a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P10 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P10a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P06 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P06 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P06a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P02 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P02 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P02a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc85_T_P09 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc85_P09 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc85_P09a As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ms_Menu As System.Windows.Forms.MenuStrip
+    Friend WithEvents ts_MenuSystem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuSystemSchliessen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindung As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sc_Main As System.Windows.Forms.SplitContainer
+    Friend WithEvents tv_Strukturbaum As System.Windows.Forms.TreeView
+    Friend WithEvents stp_Status As System.Windows.Forms.StatusStrip
+    Friend WithEvents stp_RS232 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ts_MenuVerbindungEinstellen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tm_Neu As System.Windows.Forms.Timer
+    Friend WithEvents tm_Alive As System.Windows.Forms.Timer
+    Friend WithEvents stp_Refresh As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents stp_Alive As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents spb_Refresh As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ts_MenuInfoCopyright As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungRS232 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungRS232Verbinden As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungRS232Trennen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuSystemNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuInfoHilfe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuSystemSpeichern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungBluetooth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungBluetoothVerbinden As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_MenuVerbindungBluetoothTrennen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stp_BT As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tab_Control As TabControl
+    Friend WithEvents tab_Modul As TabPage
+    Friend WithEvents gb_Keyboard As GroupBox
+    Friend WithEvents btn_KeyboardG4 As Button
+    Friend WithEvents btn_KeyboardG3 As Button
+    Friend WithEvents btn_KeyboardG2 As Button
+    Friend WithEvents btn_KeyboardG1 As Button
+    Friend WithEvents btn_KeyboardR4 As Button
+    Friend WithEvents btn_KeyboardR3 As Button
+    Friend WithEvents btn_KeyboardR2 As Button
+    Friend WithEvents btn_KeyboardR1 As Button
+    Friend WithEvents gb_Status As GroupBox
+    Friend WithEvents pic_Status_Decoder As PictureBox
+    Friend WithEvents pic_Status_LED19 As PictureBox
+    Friend WithEvents pic_Status_LED17 As PictureBox
+    Friend WithEvents pic_Status_LED14 As PictureBox
+    Friend WithEvents pic_Status_LED12 As PictureBox
+    Friend WithEvents pic_Status_LED08 As PictureBox
+    Friend WithEvents pic_Status_LED06 As PictureBox
+    Friend WithEvents pic_Status_LED03 As PictureBox
+    Friend WithEvents pic_Status_LED01 As PictureBox
+    Friend WithEvents gb_Parameter As GroupBox
+    Friend WithEvents lbl_ParameterHW As Label
+    Friend WithEvents txt_ParameterHW As TextBox
+    Friend WithEvents txt_ParameterSW As TextBox
+    Friend WithEvents lbl_ParameterSW As Label
+End Class

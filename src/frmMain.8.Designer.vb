@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gb_mbc83_CH4_lbl_ms As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH3 As System.Windows.Forms.GroupBox
+    Friend WithEvents gb_mbc83_CH3_nud_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gb_mbc83_CH3_lbl_ON As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH3_lbl_ms As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH2 As System.Windows.Forms.GroupBox
+    Friend WithEvents gb_mbc83_CH2_nud_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gb_mbc83_CH2_lbl_ON As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH2_lbl_ms As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH1 As System.Windows.Forms.GroupBox
+    Friend WithEvents gb_mbc83_CH1_nud_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gb_mbc83_CH1_lbl_ON As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc83_CH1_lbl_ms As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc83_MMAddr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc83_LocID As System.Windows.Forms.Label
+    Friend WithEvents tab_mbc84 As System.Windows.Forms.TabPage
+    Friend WithEvents gb_mbc84_CH4 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc84_Links_CH4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Links_CH4 As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc84_Rechts_CH4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Rechts_CH4 As System.Windows.Forms.Label
+    Friend WithEvents btn_mbc84_Weg_CH4 As System.Windows.Forms.Button
+    Friend WithEvents nud_mbc84_Step_CH4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Step_CH4 As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc84_CH3 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc84_Links_CH3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Links_CH3 As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc84_Rechts_CH3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Rechts_CH3 As System.Windows.Forms.Label
+    Friend WithEvents btn_mbc84_Weg_CH3 As System.Windows.Forms.Button
+    Friend WithEvents nud_mbc84_Step_CH3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Step_CH3 As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc84_CH2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc84_Links_CH2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Links_CH2 As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc84_Rechts_CH2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Rechts_CH2 As System.Windows.Forms.Label
+    Friend WithEvents btn_mbc84_Weg_CH2 As System.Windows.Forms.Button
+    Friend WithEvents nud_mbc84_Step_CH2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Step_CH2 As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc84_CH1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc84_Links_CH1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Links_CH1 As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc84_Rechts_CH1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Rechts_CH1 As System.Windows.Forms.Label
+    Friend WithEvents btn_mbc84_Weg_CH1 As System.Windows.Forms.Button
+    Friend WithEvents nud_mbc84_Step_CH1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_Step_CH1 As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc84_MMAddr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc84_LocID As System.Windows.Forms.Label
+    Friend WithEvents tab_mbc85 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_mbc86 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_mbc87 As System.Windows.Forms.TabPage
+End Class

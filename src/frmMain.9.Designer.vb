@@ -1,0 +1,67 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tab_mbc88 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_mbc89 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_mbc90 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_mbc91 As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_mbc91_Wechsel As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc91_Impuls As System.Windows.Forms.Label
+    Friend WithEvents pic_mbc91_Wechsel As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_mbc91_Impuls As System.Windows.Forms.PictureBox
+    Friend WithEvents gb_mbc91_CH4 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc91_CH4_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc91_CH4_Typ As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc91_CH4_TIO As System.Windows.Forms.Label
+    Friend WithEvents clb_mbc91_CH4 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbl_mbc91_CH4_TIOEinheit As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc91_CH3 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc91_CH3_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc91_CH3_Typ As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc91_CH3_TIO As System.Windows.Forms.Label
+    Friend WithEvents clb_mbc91_CH3 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbl_mbc91_CH3_TIOEinheit As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc91_CH2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc91_CH2_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc91_CH2_Typ As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc91_CH2_TIO As System.Windows.Forms.Label
+    Friend WithEvents clb_mbc91_CH2 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbl_mbc91_CH2_TIOEinheit As System.Windows.Forms.Label
+    Friend WithEvents gb_mbc91_CH1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_mbc91_CH1_TIO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc91_CH1_Typ As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc91_CH1_TIO As System.Windows.Forms.Label
+    Friend WithEvents clb_mbc91_CH1 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbl_mbc91_CH1_TIOEinheit As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc91_MMAddr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc91_MMAddr As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_S88ModNr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_modulnr As System.Windows.Forms.Label
+    Friend WithEvents pic_Status_LED18 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED16 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED15 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED13 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED07 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED05 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED04 As System.Windows.Forms.PictureBox
+    Friend WithEvents pic_Status_LED02 As System.Windows.Forms.PictureBox
+    Friend WithEvents nud_mbc88_T_P13 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P13 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P13a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_T_P09 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P09 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P09a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_T_P05 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P05 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P05a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_T_P01 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P01 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P01a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_T_P16 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P16 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P16a As System.Windows.Forms.Label
+    Friend WithEvents nud_mbc88_T_P12 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_mbc88_P12 As System.Windows.Forms.Label
+    Friend WithEvents lbl_mbc88_P12a As System.Windows.Forms.Label
+
+End Class
