@@ -1,0 +1,14 @@
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
+        Friend ReadOnly Property Settings() As Global.FENVEZO.My.MySettings
+            Get
+                Return Global.FENVEZO.My.MySettings.Default
+            End Get
+        End Property
+
+    End Module
+End Namespace
