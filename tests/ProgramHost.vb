@@ -1,0 +1,168 @@
+Imports System.Reflection
+Imports Microsoft.VisualBasic.CompilerServices
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts FENVEZO as a user does (My.Application with frmMain as main form, in a working folder
+''' that holds Inifiles/) on its own UI thread, and drives its windows from the tests.
+''' </summary>
+Public NotInheritable Class ProgramHost
+    Public Shared Folder As String
+    Public Shared Main As FENVEZO.frmMain
+    Public Shared Failure As Exception
+    Private Shared UiThread As Thread
+
+    ''' <summary>A new empty working folder with Inifiles/, made the current directory.</summary>
+    Public Shared Function NewFolder() As String
+        Folder = Path.Combine(Path.GetTempPath(), "fenvezo-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(Path.Combine(Folder, "Inifiles"))
+        Directory.SetCurrentDirectory(Folder)
+        Return Folder
+    End Function
+
+    ''' <summary>Starts the program in Folder (a new one when none is set) and waits for its window.</summary>
+    Public Shared Sub Start()
+        If Folder Is Nothing Then NewFolder()
+        Directory.SetCurrentDirectory(Folder)
+        ' A fresh start of the program: every module's fields get their initial values again.
+        For Each T As Type In GetType(FENVEZO.frmMain).Assembly.GetTypes()
+            If T.IsDefined(GetType(StandardModuleAttribute), False) AndAlso T.TypeInitializer IsNot Nothing Then
+                T.TypeInitializer.Invoke(Nothing, Nothing)
+            End If
+        Next
+        Failure = Nothing
+        Main = Nothing
+        UiThread = New Thread(Sub()
+                                  Try
+                                      FENVEZO.My.MyProject.Application.Run(New String() {})
+                                  Catch ex As Exception
+                                      Failure = ex
+                                  End Try
+                              End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Dim Until As Date = Now.AddSeconds(60)
+        Do While Main Is Nothing And Now < Until And Failure Is Nothing
+            Thread.Sleep(50)
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+        Loop
+        If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
+        Assert.NotNull(Main)
+        ' frmMain_Load has run once the tree has its root.
+        Assert.True(WaitFor(Function() Main.tv_Strukturbaum.Nodes.Count > 0))
+    End Sub
+
+    ''' <summary>Closes the main window as System > Schliessen does and waits for the program to end.</summary>
+    Public Shared Sub [Stop]()
+        If Main Is Nothing Then Return
+        CloseDialogs()
+        Post(Sub() Main.Close())
+        Dim Until As Date = Now.AddSeconds(30)
+        Do While UiThread.IsAlive And Now < Until
+            CloseDialogs()
+            Thread.Sleep(50)
+        Loop
+        Main = Nothing
+    End Sub
+
+    ''' <summary>Runs f on the UI thread and returns its value.</summary>
+    Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Public Shared Sub Ui(ByVal a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    ''' <summary>Queues a on the UI thread without waiting, for steps that open a modal dialog.</summary>
+    Public Shared Sub Post(ByVal a As Action)
+        Main.BeginInvoke(a)
+    End Sub
+
+    ''' <summary>Waits until cond, evaluated on the UI thread, is True.</summary>
+    Public Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
+        Dim Until As Date = Now.AddSeconds(seconds)
+        Do
+            If Ui(cond) Then Return True
+            Thread.Sleep(100)
+        Loop While Now < Until
+        Return False
+    End Function
+
+    ''' <summary>Waits for a modal window of type T (a program dialog or a message box).</summary>
+    Public Shared Function Dialog(Of T As Form)(Optional ByVal seconds As Integer = 20) As T
+        Dim Until As Date = Now.AddSeconds(seconds)
+        Do
+            Dim Found As T = Ui(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal))
+            If Found IsNot Nothing Then Return Found
+            Thread.Sleep(100)
+        Loop While Now < Until
+        Return Nothing
+    End Function
+
+    Private Shared ReadOnly MessageBoxType As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
+
+    ''' <summary>Waits for a message box, answers it with result and returns its caption and text.</summary>
+    Public Shared Function Answer(ByVal result As DialogResult, Optional ByVal seconds As Integer = 20) As String
+        Dim Until As Date = Now.AddSeconds(seconds)
+        Do
+            Dim Text As String = Ui(Function()
+                                        For Each f As Form In Application.OpenForms
+                                            If f.GetType() Is MessageBoxType AndAlso f.Visible Then
+                                                Dim Shown As String = f.Text & ": " & CStr(MessageBoxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                f.DialogResult = result
+                                                Return Shown
+                                            End If
+                                        Next
+                                        Return Nothing
+                                    End Function)
+            If Text IsNot Nothing Then Return Text
+            Thread.Sleep(100)
+        Loop While Now < Until
+        Return Nothing
+    End Function
+
+    ''' <summary>Closes every open message box and modal dialog.</summary>
+    Public Shared Sub CloseDialogs()
+        Try
+            Ui(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                       If f.Visible AndAlso f.Modal Then f.DialogResult = DialogResult.Cancel
+                   Next
+               End Sub)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>The tree's text: one line per node, indented by level.</summary>
+    Public Shared Function TreeText() As String
+        Return Ui(Function()
+                      Dim Lines As New List(Of String)
+                      Dim Walk As Action(Of TreeNodeCollection, Integer) = Nothing
+                      Walk = Sub(nodes, level)
+                                 For Each n As TreeNode In nodes
+                                     Lines.Add(New String(" "c, level * 2) & n.Text.TrimEnd())
+                                     Walk(n.Nodes, level + 1)
+                                 Next
+                             End Sub
+                      Walk(Main.tv_Strukturbaum.Nodes, 0)
+                      Return String.Join(vbLf, Lines)
+                  End Function)
+    End Function
+End Class
+
+''' <summary>Each test class that starts the program stops it again afterwards.</summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Public Sub New()
+        ProgramHost.Folder = Nothing
+        ProgramHost.NewFolder()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ProgramHost.Stop()
+    End Sub
+End Class
