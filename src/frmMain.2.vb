@@ -82,6 +82,7 @@ Partial Public Class frmMain
                 RS232ThreadReceive.Abort()
             End If
             RS232Client.Close()
+            COMLogFileSchliessen()
         End If
 
         If BTThreadIsActive = True Then
@@ -92,6 +93,7 @@ Partial Public Class frmMain
                 BTThreadReceive.Abort()
             End If
             BTClient.Close()
+            COMLogFileSchliessen()
         End If
 
         ' TCP waits up to 4 s and aborts only if the thread is still running.
@@ -107,6 +109,7 @@ Partial Public Class frmMain
                 TCPclient.Close()
             Catch ex As Exception
             End Try
+            COMLogFileSchliessen()
         End If
 
     End Sub

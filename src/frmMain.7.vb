@@ -275,10 +275,10 @@ Partial Public Class frmMain
             Do
                 ' Setting SelectedNode raises AfterSelect, and that handler sets AktTyp and AktNr.
                 ' The loop repeats until the handler has landed on the module whose name and
-                ' number match this row.
+                ' number match this row, or ends when no node has that path.
                 tv_Strukturbaum.SelectedNode = FindNode(tv_Strukturbaum.Nodes, lSearch)
                 Me.tv_Strukturbaum.Select()
-            Loop Until (((ModulGlobal(AktTyp, AktNr).ModulName = ModName) And (AktNr = lData)))
+            Loop Until tv_Strukturbaum.SelectedNode Is Nothing OrElse (((ModulGlobal(AktTyp, AktNr).ModulName = ModName) And (AktNr = lData)))
 
             ' After the jump, the first tab is brought to the front so the selected module is
             ' shown.
@@ -389,11 +389,12 @@ Partial Public Class frmMain
 
             lSearch = "FENVEZO\" + LocID + "\" + ModName
             Do
-                ' This loop ends only when AfterSelect has set AktNr to the module number from
-                ' column 3. Unlike the feedback list, the name is not compared.
+                ' This loop ends when AfterSelect has set AktNr to the module number from
+                ' column 3, or when no node has that path. Unlike the feedback list, the name is
+                ' not compared.
                 tv_Strukturbaum.SelectedNode = FindNode(tv_Strukturbaum.Nodes, lSearch)
                 Me.tv_Strukturbaum.Select()
-            Loop Until (AktNr = lData)
+            Loop Until tv_Strukturbaum.SelectedNode Is Nothing OrElse (AktNr = lData)
 
             tab_Control.SelectedTab = tab_Control.TabPages(0)
             tab_Control.TabPages(0).Show()

@@ -210,15 +210,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Menue_Info_Hilfe_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ts_MenuInfoHilfe.Click
-        Process.Start("https://www.modulhilfe.example")
+        ' Mono's shell execute finds xdg-open but does not start it, so on Unix the desktop's
+        ' opener is started by name.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "https://www.modulhilfe.example") Else Process.Start("https://www.modulhilfe.example")
     End Sub
 
     Private Sub Menue_Info_Bedienungsanleitung_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ts_MenuInfoBedienungsanleitung.Click
         Dim FileName As String = ("Inifiles\Bedienungsanleitung.pdf")
-        ' Check if file exists with its full path    
-        If File.Exists("Inifiles\Bedienungsanleitung.pdf") Then
+        ' Check if file exists with its full path (with "/", which Mono's File.Exists needs too)
+        If File.Exists("Inifiles/Bedienungsanleitung.pdf") Then
             Try
-                File.Delete("Inifiles\Bedienungsanleitung.pdf")
+                File.Delete("Inifiles/Bedienungsanleitung.pdf")
             Catch ex As Exception
                 MsgBox(Sprachen(16, 1), MsgBoxStyle.OkOnly, Sprachen(16, 2))
                 Exit Sub
@@ -226,8 +228,9 @@ Partial Public Class frmMain
         End If
 
         IO.File.WriteAllBytes(FileName, My.Resources.mbc_verwalten_bd_parametriercenter)
-        ' Opens the PDF with the program associated with the file type.
-        Process.Start(FileName)
+        ' Opens the PDF with the program associated with the file type (on Unix through xdg-open,
+        ' as in Menue_Info_Hilfe_Click, with the path in "/").
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", FileName.Replace("\", "/")) Else Process.Start(FileName)
     End Sub
 
     Private Sub Menue_Info_Copyright_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ts_MenuInfoCopyright.Click

@@ -46,7 +46,7 @@ Public NotInheritable Class ProgramHost
         Dim Until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing And Now < Until And Failure Is Nothing
             Thread.Sleep(50)
-            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso IsShown(f))
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
@@ -66,6 +66,14 @@ Public NotInheritable Class ProgramHost
         Loop
         Main = Nothing
     End Sub
+
+    ' Mono runs queued calls while a form's Load handler creates windows, so a form counts as
+    ' open only once it has raised Shown, which follows Load.
+    Private Shared ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    Private Shared Function IsShown(ByVal f As Form) As Boolean
+        Return CBool(ShownRaised.GetValue(f))
+    End Function
 
     ''' <summary>Runs f on the UI thread and returns its value.</summary>
     Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
@@ -95,7 +103,7 @@ Public NotInheritable Class ProgramHost
     Public Shared Function Dialog(Of T As Form)(Optional ByVal seconds As Integer = 20) As T
         Dim Until As Date = Now.AddSeconds(seconds)
         Do
-            Dim Found As T = Ui(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal))
+            Dim Found As T = Ui(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso IsShown(f)))
             If Found IsNot Nothing Then Return Found
             Thread.Sleep(100)
         Loop While Now < Until
