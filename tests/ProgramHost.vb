@@ -46,7 +46,9 @@ Public NotInheritable Class ProgramHost
         Dim Until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing And Now < Until And Failure Is Nothing
             Thread.Sleep(50)
-            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+            ' Under Mono InvokeRequired turns True only once frmMain_Load has run; before that Ui(...)
+            ' would run on the test's thread in the middle of the start.
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso f.InvokeRequired)
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
