@@ -180,7 +180,7 @@ Partial Public Class frmMain
         ts_MenuVerbindungEinstellen.Enabled = False
         rtb_MonitorReceived.Enabled = True
         lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 57)
-        stp_TCP.Text = "TCP: IP-" & TCPIP & " RX-/TX-" & Format("#####", TCPSocketNo)
+        stp_TCP.Text = "TCP: IP-" & TCPIP & " RX-/TX-" & Format(TCPSocketNo, "#####")
         tm_Neu.Start()
         tm_Alive.Start()
 
