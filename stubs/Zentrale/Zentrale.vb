@@ -59,6 +59,8 @@ Module Zentrale
             End SyncLock
             Command = Console.ReadLine()
         Loop
+        ' Without standard input it goes on serving the program.
+        Thread.Sleep(Timeout.Infinite)
     End Sub
 
     Private Sub StartThread(ByVal work As ThreadStart)
