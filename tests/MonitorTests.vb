@@ -23,8 +23,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub MonitorShowsDecodedFramesAndKeepsThemInTheLogFile()
-        Dim Logs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "FENVEZO", "LogfilesTCP")
-        Dim Before As String() = If(Directory.Exists(Logs), Directory.GetFiles(Logs), New String() {})
+        Dim Log As String
         Using Zentrale As New StandIn()
             ProgramHost.Start()
             Zentrale.ConnectTcp()
@@ -36,9 +35,10 @@ Public Class MonitorTests
             Assert.Contains(" R PRIO: 00 ID: 17 HASH: 0300 DLC: 8 DATEN: 00 00 18 10 00 00 ", Monitor)
             Assert.Contains("> Zubehör schalten (Antwort) FENVEZO Sub-Cmd: Modul: Neuanmeldung Daten", Monitor)
 
+            Log = COMPfad.Replace("\", "/")
             ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungTCPTrennen.PerformClick())
         End Using
-        Dim Log As String = Directory.GetFiles(Logs).Except(Before).Single()
+        Assert.StartsWith(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/FENVEZO/LogfilesTCP/", Log)
         Assert.EndsWith(" - CAN over TCP.txt", Log)
         ' Closed on Trennen: the whole file is there and can be opened by others.
         Dim Text As String = File.ReadAllText(Log)
