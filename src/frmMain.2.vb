@@ -48,6 +48,9 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
 
+        ' Stopped before Close, which disposes frmLoks: a later frmLoks would make a new one, whose
+        ' first loco request goes out on the open link while it is being closed.
+        frmLoks.Timer_Refresh.Stop()
         Try
             frmLoks.Close()
         Catch ex As Exception
@@ -65,8 +68,6 @@ Partial Public Class frmMain
         ' on a closing link.
         tm_Alive.Stop()
         tm_Neu.Stop()
-
-        frmLoks.Timer_Refresh.Stop()
 
         DB_KomPara_Speichern()
 

@@ -20,36 +20,56 @@ Public Class DatenbankTests
         Return IO.File.ReadAllLines(file)
     End Function
 
-    ''' <summary>Opens Verbindung > Einstellen, types the IP address, port and Kenner, and confirms.</summary>
-    Private Shared Sub Einstellen(ByVal ip As String, ByVal port As Integer, ByVal kenner As String)
-        ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuVerbindungEinstellen.PerformClick())
-        Dim Init As frmInit = ProgramHost.Dialog(Of frmInit)()
-        ProgramHost.Ui(Sub()
-                           Init.txtMBCIP.Text = ip
-                           Init.txtMBCTXPort.Text = CStr(port)
-                           Init.txtKenner.Text = kenner
-                           Init.btnOk.PerformClick()
-                       End Sub)
-        Assert.True(ProgramHost.WaitFor(Function() Not Init.Visible))
-    End Sub
+    ''' <summary>True once every module type has a module in the tree.</summary>
+    Private Shared Function EveryType() As Boolean
+        Return Enumerable.Range(1, MaxTyp).All(Function(t) ModulGlobal(t, 0).ModulAnzahl >= 1)
+    End Function
 
     <Fact>
-    Public Sub ModulesAndSettingsComeBackAfterClosing()
-        WriteDb(Version)
-        ProgramHost.Start()
-        Einstellen("127.0.0.1", 15731, "1A2B")
-        ProgramHost.Stop()
+    Public Sub RegisteredModulesAndSettingsComeBackAfterClosingWhileConnected()
+        Dim Tree As String
+        Dim Log As String
+        Dim Last As String = Nothing
+        Using Zentrale As New StandIn()
+            ProgramHost.Start()
+            Zentrale.ConnectTcp()
+            Assert.True(ProgramHost.WaitFor(Function() EveryType(), 60))
+            Tree = ProgramHost.TreeText()
+            Log = ProgramHost.Ui(Function() COMPfad).Replace("\", "/")
+            ' Scans and polls held, the monitor's last entry is the last one the log must keep.
+            ProgramHost.Ui(Sub() ProgramHost.Main.tm_Alive.Stop())
+            ProgramHost.Ui(Sub() ProgramHost.Main.tm_Neu.Stop())
+            Do Until Last = ProgramHost.Ui(Function() ProgramHost.Main.rtb_MonitorReceived.Text)
+                Last = ProgramHost.Ui(Function() ProgramHost.Main.rtb_MonitorReceived.Text)
+                Thread.Sleep(500)
+            Loop
+            Last = String.Join(vbCrLf, Last.Replace(vbCr, "").Split(CChar(vbLf)).Where(Function(l) l <> "").Reverse().Take(2).Reverse())
 
-        ' Every module is saved in status 4, the settings in the order DB_KomPara_Laden reads them.
-        Assert.Equal({Version, "4 " & Drehscheibe, "4 " & Bahnhof}, Lines("Inifiles/fenvezo_db.txt"))
-        Assert.Equal({"-", "-", "1A2B", "6D", "127.0.0.1", " 1"}, Lines("Inifiles/fenvezo_init.txt"))
+            ' System > Schliessen while connected: the program ends without a message.
+            ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemSchliessen.PerformClick())
+            Dim Until As Date = Now.AddSeconds(20)
+            Do Until ProgramHost.Main.IsDisposed OrElse Now > Until
+                Thread.Sleep(100)
+            Loop
+            Assert.True(ProgramHost.Main.IsDisposed)
+            ProgramHost.Main = Nothing
+        End Using
+
+        ' The registered modules (status 3) and the settings, in the order DB_KomPara_Laden reads them.
+        Dim Db As String() = Lines("Inifiles/fenvezo_db.txt")
+        Assert.Equal(Tree.Split(CChar(vbLf)).Count(Function(l) l.StartsWith("    ")), Db.Length - 1)
+        Assert.All(Db.Skip(1), Sub(l) Assert.Matches("^3 mbc-\d\d \d{4} 0x\w{16} 0x6D\w{6} \d\.\d\d \d\d\.\d\d\.\d\d &H\w{4} &H\w{4} .+$", l))
+        ' (The sixth line, the language, is SpracheTests' matter.)
+        Assert.Equal({"-", "-", "AAAA", "6D", "127.0.0.1"}, Lines("Inifiles/fenvezo_init.txt").Take(5))
+        ' The monitor's log file is closed with its last lines.
+        Dim Text As String = File.ReadAllText(Log)
+        File.Delete(Log)
+        Assert.Contains("Logfile ohne Gewähr", Text)
+        Assert.EndsWith(Last & vbCrLf, Text)
 
         ProgramHost.Start()
-        Assert.Contains("  mbc-85" & vbLf & "    Drehscheibe" & vbLf & "  mbc-86", ProgramHost.TreeText())
-        Assert.Contains("  mbc-88" & vbLf & "    Bahnhof Nord" & vbLf & "  mbc-89", ProgramHost.TreeText())
-        Assert.Equal(4, ProgramHost.Ui(Function() ModulGlobal(TypNr_mbc85, 1).ModulStatus))
-        Assert.Equal(Version, ProgramHost.Ui(Function() DBVersion))
-        Assert.Equal("1A2B", ProgramHost.Ui(Function() CS2_Kenner))
+        Assert.Equal(Tree, ProgramHost.TreeText())
+        Assert.True(ProgramHost.Ui(Function() Enumerable.Range(1, MaxTyp).All(Function(t) ModulGlobal(t, 1).ModulStatus = 4)))
         Assert.Equal("127.0.0.1", ProgramHost.Ui(Function() TCPIP))
         Assert.True(ProgramHost.Ui(Function() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.Enabled))
     End Sub
@@ -74,64 +94,40 @@ Public Class DatenbankTests
 
         ProgramHost.Stop()
         Assert.Equal({Made}, Lines("Inifiles/fenvezo_db.txt"))
-        Assert.Equal({"-", "-", "AAAA", "6D", "0.0.0.0", " 1"}, Lines("Inifiles/fenvezo_init.txt"))
+        Assert.Equal({"-", "-", "AAAA", "6D", "0.0.0.0"}, Lines("Inifiles/fenvezo_init.txt").Take(5))
     End Sub
 
     <Fact>
-    Public Sub ClosingWhileConnectedKeepsTheLastLinesOfTheLog()
-        Dim Peer As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
-        Peer.Start()
-        Try
-            WriteDb(Version)
-            ProgramHost.Start()
-            Einstellen("127.0.0.1", CType(Peer.LocalEndpoint, System.Net.IPEndPoint).Port, "AAAA")
-            ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.PerformClick())
-            Assert.True(ProgramHost.WaitFor(Function() TCPThreadIsActive))
-            Dim Log As String = ProgramHost.Ui(Function() COMPfad)
-            ' With a module selected, the read request that closing sends (frmLoks comes back to
-            ' life in frmMain_FormClosing) goes out on the link instead of failing and ending it.
-            ProgramHost.Ui(Sub() ProgramHost.Main.tv_Strukturbaum.SelectedNode = ProgramHost.Main.tv_Strukturbaum.Nodes(0).Nodes(5).Nodes(0))
-
-            ProgramHost.Stop()
-            Try
-                Assert.Equal("Logfile ohne Gewähr", Lines(Log).ElementAtOrDefault(4))
-                Assert.StartsWith("-----", Lines(Log).ElementAtOrDefault(5))
-            Finally
-                File.Delete(Log)
-            End Try
-        Finally
-            Peer.Stop()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub NeuEmptiesTheDatabaseAfterYes()
+    Public Sub NeuEmptiesTheDatabaseAndTheModulesRegisterAgain()
         WriteDb(Version)
-        ProgramHost.Start()
-        Dim Tree As String = ProgramHost.TreeText()
+        Using Zentrale As New StandIn()
+            ProgramHost.Start()
+            Zentrale.ConnectTcp()
+            ' The stand-in's modules join the two from the file.
+            Assert.True(ProgramHost.WaitFor(Function() EveryType() And ModulGlobal(TypNr_mbc85, 0).ModulAnzahl = 2, 60))
+            Dim Tree As String = ProgramHost.TreeText()
 
-        ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemNeu.PerformClick())
-        Assert.NotNull(ProgramHost.Answer(DialogResult.No))
-        Assert.Equal(Tree, ProgramHost.TreeText())
-        Assert.True(File.Exists("Inifiles/fenvezo_db.txt"))
-        Assert.Equal(Version, ProgramHost.Ui(Function() DBVersion))
+            ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemNeu.PerformClick())
+            Assert.NotNull(ProgramHost.Answer(DialogResult.No))
+            Assert.Equal(Tree, ProgramHost.TreeText())
+            Assert.True(File.Exists("Inifiles/fenvezo_db.txt"))
+            Assert.Equal(Version, ProgramHost.Ui(Function() DBVersion))
 
-        ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemNeu.PerformClick())
-        Assert.NotNull(ProgramHost.Answer(DialogResult.Yes))
-        Assert.True(ProgramHost.WaitFor(Function() Not File.Exists("Inifiles/fenvezo_db.txt")))
-        Assert.Equal(13, ProgramHost.Ui(Function() ProgramHost.Main.tv_Strukturbaum.Nodes(0).Nodes.Count))
-        Assert.DoesNotContain("Drehscheibe", ProgramHost.TreeText())
-        Assert.DoesNotContain("Bahnhof", ProgramHost.TreeText())
-        Assert.Equal(0, ProgramHost.Ui(Function() ModulGlobal(TypNr_mbc85, 0).ModulAnzahl))
-        ' The new version goes out with the next scan.
-        Dim Neu As String = ProgramHost.Ui(Function() DBVersion)
-        Assert.NotEqual(Version, Neu)
-        Assert.True(ProgramHost.Ui(Function() ProgramHost.Main.tm_Neu.Enabled))
-        Assert.EndsWith(" " & HexOf(Neu.Substring(8)), ProgramHost.Ui(Function() MsgDatenbankLOW))
-        Assert.Equal(38, ProgramHost.Ui(Function() Len(MsgDatenbankLOW)))
+            ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemNeu.PerformClick())
+            Assert.NotNull(ProgramHost.Answer(DialogResult.Yes))
+            Assert.Equal(String.Join(vbLf, {"FENVEZO", "  mbc-80", "  mbc-81", "  mbc-82", "  mbc-83", "  mbc-84", "  mbc-85", "  mbc-86", "  mbc-87", "  mbc-88", "  mbc-89", "  mbc-90", "  mbc-91", "  mbc-92"}), ProgramHost.TreeText())
+            Assert.False(File.Exists("Inifiles/fenvezo_db.txt"))
+            Dim Neu As String = ProgramHost.Ui(Function() DBVersion)
+            Assert.NotEqual(Version, Neu)
+            Assert.EndsWith(" " & HexOf(Neu.Substring(8)), ProgramHost.Ui(Function() MsgDatenbankLOW))
+            Assert.Equal(38, ProgramHost.Ui(Function() Len(MsgDatenbankLOW)))
 
-        ProgramHost.Stop()
-        Assert.Equal({Neu}, Lines("Inifiles/fenvezo_db.txt"))
+            ' The next scan sends the new version, and the stand-in's modules register again as new.
+            Assert.NotNull(Zentrale.WaitLine("new database " & Neu))
+            Assert.True(ProgramHost.WaitFor(Function() EveryType(), 60))
+            Assert.Equal("0x0000000000008501", ProgramHost.Ui(Function() ModulGlobal(TypNr_mbc85, 1).ModulSerNr))
+            Assert.Equal(1, ProgramHost.Ui(Function() ModulGlobal(TypNr_mbc85, 0).ModulAnzahl))
+        End Using
     End Sub
 
     <Fact>
