@@ -524,8 +524,8 @@ Partial Public Class frmMain
             Exit Sub
         End Try
         RS232ThreadReceive = New System.Threading.Thread(AddressOf ReceiveMessagesRS232)
-        RS232ThreadReceive.Start()
         RS232ThreadIsActive = True
+        RS232ThreadReceive.Start()
 
 
         COMLogFileOeffnen(RS232Log)
