@@ -166,5 +166,10 @@ Public MustInherit Class ProgramTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ProgramHost.Stop()
+        Finish()
+    End Sub
+
+    ''' <summary>What a test class still has to end after the program has stopped.</summary>
+    Protected Overridable Sub Finish()
     End Sub
 End Class
