@@ -104,7 +104,7 @@ Public Class DatenbankTests
             ProgramHost.Start()
             Zentrale.ConnectTcp()
             ' The stand-in's modules join the two from the file.
-            Assert.True(ProgramHost.WaitFor(Function() EveryType() And ModulGlobal(TypNr_mbc85, 0).ModulAnzahl = 2, 60))
+            Assert.True(ProgramHost.WaitFor(Function() EveryType() And ModulGlobal(TypNr_mbc85, 0).ModulAnzahl = 2 And ModulGlobal(TypNr_mbc88, 0).ModulAnzahl = 2, 60))
             Dim Tree As String = ProgramHost.TreeText()
 
             ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuSystemNeu.PerformClick())
