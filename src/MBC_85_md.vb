@@ -334,7 +334,7 @@ Module MBC_85_md
         Try
             frmMain.nud_mbc85_S88ModNr.Value = Val(ModulGlobal(AktTyp, AktNr).mbc85.S88ModNr)
         Catch ex As Exception
-            frmMain.nud_mbc85_S88ModNr.Value = Val(S88ModNr_New)
+            frmMain.nud_mbc85_S88ModNr.Value = 1
         End Try
 
         If ModulGlobal(AktTyp, AktNr).mbc85.S88ModNr = 0 Then frmMain.txt_mbc85_BusNr.Text = 0

@@ -113,6 +113,27 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
+#Region "mbc-091 Typ"
+    ''' <summary>
+    ''' As on the mbc-83 page, the number passed is the channel, 1 to 4.
+    ''' </summary>
+    Private Sub Register_mbc91_clb_CH1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles clb_mbc91_CH1.SelectedIndexChanged
+        mbc91_tabpage_NutzungSet(clb_mbc91_CH1, 1)
+    End Sub
+
+    Private Sub Register_mbc91_clb_CH2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles clb_mbc91_CH2.SelectedIndexChanged
+        mbc91_tabpage_NutzungSet(clb_mbc91_CH2, 2)
+    End Sub
+
+    Private Sub Register_mbc91_clb_CH3_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles clb_mbc91_CH3.SelectedIndexChanged
+        mbc91_tabpage_NutzungSet(clb_mbc91_CH3, 3)
+    End Sub
+
+    Private Sub Register_mbc91_clb_CH4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles clb_mbc91_CH4.SelectedIndexChanged
+        mbc91_tabpage_NutzungSet(clb_mbc91_CH4, 4)
+    End Sub
+#End Region
+
 #Region "mbc-92 Märklin Adresse"
     Private Sub Register_nud_mbc92_mmlok_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nud_mbc92_MMLok.ValueChanged
         mbc92_tabpage_MM_Set()

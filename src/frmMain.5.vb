@@ -134,6 +134,8 @@ Partial Public Class frmMain
                 Return "&H" & FormHEX("0", 4, Val(ModulGlobal(AktTyp, AktNr).mbc84.MMAddr) + index)
             Case "mbc-91"
                 Return "&H" & FormHEX("0", 4, Val(ModulGlobal(AktTyp, AktNr).mbc91.MMAddr) + index)
+            Case "mbc-92"
+                Return "&H" & FormHEX("0", 4, Val(ModulGlobal(AktTyp, AktNr).mbc92.MMAddr) + index)
         End Select
         Return "&H0000"
     End Function

@@ -251,6 +251,7 @@ Module mbc_81_md
     ''' <remarks></remarks>
     Public Sub mbc81_parameter_fill()
 
+        ModulGlobal(AktTyp, AktNr).mbc81.MMAddr = "&H" & ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_H) & ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_L)
         ModulGlobal(AktTyp, AktNr).mbc81.BUS0 = Val("&H" & ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_STATUS))
 
         ' This only locks. Fields for Switchboard are unlocked by mbc81_tabpage_aktivieren.

@@ -110,6 +110,8 @@ Module mbc_82_md
         'Kurzzeitlatenz Interaktion aktivieren
         If FLAG_CS2_Active = True Then
             frmMain.nud_mbc82_Latenz.Enabled = False
+        Else
+            frmMain.nud_mbc82_Latenz.Enabled = True
         End If
 
 

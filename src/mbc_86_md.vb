@@ -215,7 +215,7 @@ Module mbc_86_md
         Try
             frmMain.nud_mbc86_S88ModNr.Value = Val(ModulGlobal(AktTyp, AktNr).mbc86.S88ModNr)
         Catch ex As Exception
-            frmMain.nud_mbc86_S88ModNr.Value = Val(S88ModNr_New)
+            frmMain.nud_mbc86_S88ModNr.Value = 1
         End Try
 
         If ModulGlobal(AktTyp, AktNr).mbc86.S88ModNr = 0 Then

@@ -101,8 +101,9 @@ Module mbc_88_md
             .ModulImage = My.Resources.img_mbc_88
 
             'Default remember image ein
-            For i = 1 To 8
-                ' Index runs 1 to 8, one entry per contact of a half-module.
+            For Each i In New Integer() {5, 13, 6, 14, 15, 7, 16, 8}
+                ' One entry per contact of a half-module: these slots show LED12 to LED19, where
+                ' Register_Modul_Aktorstellung_Show puts the eight input bits.
                 .ModulRMImageOn(i) = True
             Next
 
@@ -347,7 +348,7 @@ Module mbc_88_md
         Try
             frmMain.nud_mbc88_S88ModNr.Value = Val(ModulGlobal(AktTyp, AktNr).mbc88.S88ModNr)
         Catch ex As Exception
-            frmMain.nud_mbc88_S88ModNr.Value = Val(S88ModNr_New)
+            frmMain.nud_mbc88_S88ModNr.Value = 1
         End Try
 
         ' SelectedIndex outside the list throws, so a half-module byte other than 0 or 1 falls
@@ -509,13 +510,13 @@ Module mbc_88_md
             update_LByte = MBC_88_S88_MOD
             update_eeprom = EE_88_S88_MOD
 
+            ' This redraws the delays of the half no longer shown, whose handlers then set
+            ' FLAG_Prog_Index to the delays: the ElseIf below keeps the half-module byte as the block.
             mbc88_tabpage_aktivieren()
 
             'Update internes SysArray für Aktorstellung
             ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_88_S88_MOD) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc88.S88ModHalbNr)
-        End If
-
-        If FLAG_Prog_Index = PROG_INDEX_S88Timing Then 'ACHTUNG 8 BYTE
+        ElseIf FLAG_Prog_Index = PROG_INDEX_S88Timing Then 'ACHTUNG 8 BYTE
             mbc88_tabpage_aktivieren()
             update_HByte = MBC_88_S_INTS88
             ' Last index is inclusive, so the range covers all eight delay bytes, MBC_88_S_INTS88

@@ -75,7 +75,7 @@ Module mbc_89_md
         Dim u, v As Integer
 
         For u = 0 To MaxNr
-            With ModulGlobal(TypNr_mbc91, u)
+            With ModulGlobal(TypNr_mbc89, u)
                 ' The array gets indices 0..65, but only 0..64 are filled and used, matching the
                 ' 65 magnet entries.
                 ReDim .mbc89.Protokoll(MBC_89_L_MAGNET)

@@ -36,6 +36,7 @@ Module mbc_91_md
     Dim PROG_INDEX_MMTiming As Object = 1
     Dim PROG_INDEX_MMAus As Object = 2
     Dim PROG_INDEX_MMRueck As Object = 3
+    Dim PROG_INDEX_MMArt As Object = 4
 
     Dim MM_New As String = "&H33FC"
     Dim MMArt_New As Integer = CInt("&H00")
@@ -89,9 +90,15 @@ Module mbc_91_md
     ''' <summary>
     ''' Disables every field except the one being edited, so only one block is pending when
     ''' mbc91_Update sends. Block 0 leaves all four timing fields enabled because the four timing
-    ''' bytes are sent together.
+    ''' bytes are sent together, and block 4 leaves the four type lists, whose bits share one byte.
     ''' </summary>
     Public Sub mbc91_tabpage_sperren(ByVal block As Integer)
+        If block <> 4 Then
+            frmMain.clb_mbc91_CH1.Enabled = False
+            frmMain.clb_mbc91_CH2.Enabled = False
+            frmMain.clb_mbc91_CH3.Enabled = False
+            frmMain.clb_mbc91_CH4.Enabled = False
+        End If
         If block = 0 Then
             frmMain.nud_mbc91_MMAddr.Enabled = False
             frmMain.nud_mbc91_Aus.Enabled = False
@@ -124,6 +131,16 @@ Module mbc_91_md
             frmMain.nud_mbc91_MMAddr.Enabled = False
             frmMain.nud_mbc91_Aus.Enabled = False
         End If
+        If block = 4 Then
+            frmMain.nud_mbc91_CH1_TIO.Enabled = False
+            frmMain.nud_mbc91_CH2_TIO.Enabled = False
+            frmMain.nud_mbc91_CH3_TIO.Enabled = False
+            frmMain.nud_mbc91_CH4_TIO.Enabled = False
+
+            frmMain.nud_mbc91_MMAddr.Enabled = False
+            frmMain.nud_mbc91_Aus.Enabled = False
+            frmMain.nud_mbc91_Rueck.Enabled = False
+        End If
     End Sub
     ''' <summary>
     ''' Re-enables every field and clears the Wheat edit highlight after a block has been sent.
@@ -144,6 +161,15 @@ Module mbc_91_md
         frmMain.nud_mbc91_CH3_TIO.BackColor = Color.White
         frmMain.nud_mbc91_CH4_TIO.Enabled = True
         frmMain.nud_mbc91_CH4_TIO.BackColor = Color.White
+
+        frmMain.clb_mbc91_CH1.Enabled = True
+        frmMain.clb_mbc91_CH1.BackColor = Color.White
+        frmMain.clb_mbc91_CH2.Enabled = True
+        frmMain.clb_mbc91_CH2.BackColor = Color.White
+        frmMain.clb_mbc91_CH3.Enabled = True
+        frmMain.clb_mbc91_CH3.BackColor = Color.White
+        frmMain.clb_mbc91_CH4.Enabled = True
+        frmMain.clb_mbc91_CH4.BackColor = Color.White
 
     End Sub
 
@@ -239,6 +265,29 @@ Module mbc_91_md
             frmMain.txt_mbc91_CH3_Addr.Text = Val("&H" & Hex(frmMain.nud_mbc91_MMAddr.Value)) - &H3000 + 3   'Offset 1 má_e_ig 4092
             frmMain.txt_mbc91_CH4_Addr.Text = Val("&H" & Hex(frmMain.nud_mbc91_MMAddr.Value)) - &H3000 + 4   'Offset 1 má_e_ig 4092
         End If
+    End Sub
+
+    ''' <summary>
+    ''' As on the mbc-83 page: the two items of a channel's type list act like option buttons, and the
+    ''' chosen index goes into that channel's bit of MMArt (1, 4, 16 or 64 for channels 1 to 4, as
+    ''' mbc91_tabpage_typ reads them). A SelectedIndex of -1 stores nothing.
+    ''' </summary>
+    Public Sub mbc91_tabpage_NutzungSet(ByRef nud As Object, ByVal channel As Integer)
+        Dim NudIndex As Integer = nud.SelectedIndex
+        Dim Bit As Integer = 4 ^ (channel - 1)
+
+        If FLAG_Edit_Enable = False Or NudIndex = -1 Then Exit Sub
+
+        FLAG_Prog_Index = PROG_INDEX_MMArt
+        mbc91_tabpage_sperren(4)
+        frmMain.Register_Modul_Buttons_Enable(False, True, True, False, False, False)
+
+        nud.SetItemChecked(NudIndex, True)
+        nud.SetItemChecked(1 - NudIndex, False)
+        nud.BackColor = Color.Wheat
+        ' Back to -1, so that a second click on the same item is seen again.
+        nud.ClearSelected()
+        ModulGlobal(AktTyp, AktNr).mbc91.MMArt = "&H" & FormHEX("0", 2, (Val(ModulGlobal(AktTyp, AktNr).mbc91.MMArt) And Not Bit) Or Bit * NudIndex)
     End Sub
 
     Public Sub mbc91_tabpage_AusSet()
@@ -361,7 +410,15 @@ Module mbc_91_md
             ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_83_RUECK) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc91.MMRueck)
         End If
 
-        ' If FLAG_Prog_Index matches none of the four indexes, COMUpdateStart is still called with
+        If FLAG_Prog_Index = PROG_INDEX_MMArt Then
+            von = MBC_91_MM_ART
+            bis = MBC_91_MM_ART
+            eeaddr = EE_91_MM_ART
+            mbc91_tabpage_aktivieren()
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_91_MM_ART) = Right(ModulGlobal(AktTyp, AktNr).mbc91.MMArt, 2)
+        End If
+
+        ' If FLAG_Prog_Index matches none of the five indexes, COMUpdateStart is still called with
         ' 0, 0 and an empty address.
         frmMain.COMUpdateStart(von, bis, eeaddr)
     End Sub

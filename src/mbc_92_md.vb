@@ -313,7 +313,7 @@ Module mbc_92_md
         Try
             frmMain.nud_mbc92_S88ModNr.Value = Val(ModulGlobal(AktTyp, AktNr).mbc92.S88ModNr)
         Catch ex As Exception
-            frmMain.nud_mbc92_S88ModNr.Value = Val(S88ModNr_New)
+            frmMain.nud_mbc92_S88ModNr.Value = 1
         End Try
 
         If ModulGlobal(AktTyp, AktNr).mbc92.S88ModNr = 0 Then frmMain.txt_mbc92_busnr.Text = 0
