@@ -27,8 +27,12 @@ Public NotInheritable Class ProgramHost
         Directory.SetCurrentDirectory(Folder)
         ' A fresh start of the program: every module's fields get their initial values again.
         For Each T As Type In GetType(FENVEZO.frmMain).Assembly.GetTypes()
-            If T.IsDefined(GetType(StandardModuleAttribute), False) AndAlso T.TypeInitializer IsNot Nothing Then
-                T.TypeInitializer.Invoke(Nothing, Nothing)
+            If T.IsDefined(GetType(StandardModuleAttribute), False) Then
+                ' Fields without an initial value (AktTyp, say) keep theirs through the initialiser.
+                For Each F As FieldInfo In T.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    If Not F.IsLiteral AndAlso Not F.IsInitOnly Then F.SetValue(Nothing, Nothing)
+                Next
+                If T.TypeInitializer IsNot Nothing Then T.TypeInitializer.Invoke(Nothing, Nothing)
             End If
         Next
         Failure = Nothing
