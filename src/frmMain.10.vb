@@ -266,8 +266,8 @@ Partial Public Class frmMain
                         stp_Refresh.Text = Sprachen(1, 6)
                         spb_Refresh.Value = 0
                         spb_Refresh.Enabled = False
-                        If IOStart = MBC_80_BT_Name Then COMUpdateStop()
-                        If IOStart = MBC_80_BT_PW Then COMUpdateStop()
+                        ' Only the mbc-80's Bluetooth name and password end here, without "<W> 00" and read-back.
+                        If AktTyp = TypNr_mbc80 And (IOStart = MBC_80_BT_Name Or IOStart = MBC_80_BT_PW) Then COMUpdateStop()
                     Else
                         ToTransceiver = FormHEX("0", 4, Databyte)
                         ByteHi = Strings.Left(ToTransceiver, 2)

@@ -46,7 +46,7 @@ Public NotInheritable Class ProgramHost
         Dim Until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing And Now < Until And Failure Is Nothing
             Thread.Sleep(50)
-            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso f.tv_Strukturbaum.IsHandleCreated)
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
@@ -67,13 +67,14 @@ Public NotInheritable Class ProgramHost
         Main = Nothing
     End Sub
 
-    ''' <summary>Runs f on the UI thread and returns its value.</summary>
+    ''' <summary>Runs f on the UI thread and returns its value (through the tree: under Mono the main
+    ''' form itself does not know its thread and would run f on the caller's).</summary>
     Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
+        Return CType(Main.tv_Strukturbaum.Invoke(f), T)
     End Function
 
     Public Shared Sub Ui(ByVal a As Action)
-        Main.Invoke(a)
+        Main.tv_Strukturbaum.Invoke(a)
     End Sub
 
     ''' <summary>Queues a on the UI thread without waiting, for steps that open a modal dialog.</summary>

@@ -63,7 +63,9 @@ Public Class StandIn
         Return WaitLine("peek " & n & " " & address & ":", 10, From).Split(":"c)(1).Trim()
     End Function
 
+    ''' <summary>Closes the program first: a link lost while it runs ends in its message box.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        ProgramHost.Stop()
         Try
             Process.Kill()
         Catch ex As Exception
