@@ -72,13 +72,14 @@ Public NotInheritable Class ProgramHost
         Main = Nothing
     End Sub
 
-    ''' <summary>Runs f on the UI thread and returns its value.</summary>
+    ''' <summary>Runs f on the UI thread and returns its value (through the tree: under Mono the main
+    ''' form itself does not know its thread and would run f on the caller's).</summary>
     Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
+        Return CType(Main.tv_Strukturbaum.Invoke(f), T)
     End Function
 
     Public Shared Sub Ui(ByVal a As Action)
-        Main.Invoke(a)
+        Main.tv_Strukturbaum.Invoke(a)
     End Sub
 
     ''' <summary>Queues a on the UI thread without waiting, for steps that open a modal dialog.</summary>
