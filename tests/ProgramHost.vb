@@ -56,11 +56,6 @@ Public NotInheritable Class ProgramHost
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
-        ' Until the window knows its UI thread, Mono runs Invoke on the calling thread (where the
-        ' program's default form instances are other, hidden forms): wait for that first.
-        Do While Not Main.InvokeRequired And Now < Until
-            Thread.Sleep(50)
-        Loop
         ' frmMain_Load has run once the tree has its root.
         Assert.True(WaitFor(Function() Main.tv_Strukturbaum.Nodes.Count > 0))
     End Sub
