@@ -240,8 +240,9 @@ Partial Public Class frmMain
 
         ModulAKT = ModulGlobal(Static_Lp_1, Static_Lp_2)
         ' The previous request got no reply. The fourth miss in a row marks the module status 4
-        ' with the alternate icon, then the counter starts again at 0.
-        If (FLAG_Alive_Start = True) And (FLAG_Alive_Ack = False) Then
+        ' with the alternate icon, then the counter starts again at 0. A module deleted (status 5)
+        ' while its request waited keeps status 5.
+        If (FLAG_Alive_Start = True) And (FLAG_Alive_Ack = False) And (ModulGlobal(Static_Lp_1, Static_Lp_2).ModulStatus <> 5) Then
 
             ModulGlobal(Static_Lp_1, Static_Lp_2).ModulIsAlive += 1
             If ModulGlobal(Static_Lp_1, Static_Lp_2).ModulIsAlive = 4 Then

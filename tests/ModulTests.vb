@@ -279,12 +279,20 @@ Public Class ModulTests
         File.WriteAllText("Inifiles/fenvezo_db.txt", Gespeichert & "2 mbc-86 8601 0x0000000000000099 0x6D383600 1.01 01.00.00 000000 000003 Alter Melder      " & vbLf)
         Using Zentrale As New StandIn()
             Verbinden(Zentrale, TypNr_mbc85)
-            ProgramHost.Ui(Sub() ProgramHost.Main.tv_Strukturbaum.SelectedNode = Knoten(TypNr_mbc86))
+            ' It is deleted while a poll waits for it, after three polls without answer.
+            Dim Abfrage As Func(Of Boolean) = Function() ProgramHost.Main.stp_Alive.Text.Contains("mbc-86/Alter Melder")
+            Assert.True(ProgramHost.WaitFor(Abfrage, 30))
+            ProgramHost.Ui(Sub()
+                               ModulGlobal(TypNr_mbc86, 1).ModulIsAlive = 3
+                               ProgramHost.Main.tv_Strukturbaum.SelectedNode = Knoten(TypNr_mbc86)
+                           End Sub)
             Assert.Equal("Alter Melder", ProgramHost.Ui(Function() ProgramHost.Main.txt_ParameterName.Text.TrimEnd()))
             ProgramHost.Ui(Sub() ProgramHost.Main.btn_ControlLoeschen.PerformClick())
             Assert.Equal(5, ModulGlobal(TypNr_mbc86, 1).ModulStatus)
             Assert.Equal(5, ProgramHost.Ui(Function() Knoten(TypNr_mbc86).ImageIndex))
             Assert.False(ProgramHost.Ui(Function() ProgramHost.Main.btn_ControlLoeschen.Enabled))
+            Assert.True(ProgramHost.WaitFor(Function() Not Abfrage()))
+            Assert.Equal(5, ModulGlobal(TypNr_mbc86, 1).ModulStatus)
         End Using
         Dim Db As String = File.ReadAllText("Inifiles/fenvezo_db.txt")
         Assert.DoesNotContain("Alter Melder", Db)
