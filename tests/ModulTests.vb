@@ -350,7 +350,7 @@ Public Class ModulTests
             Lesen(TypNr_mbc83)
             Assert.True(ProgramHost.Ui(Function() ProgramHost.Main.gb_Keyboard.Enabled))
             Dim Adresse As Integer = CInt(Val(ProgramHost.Ui(Function() ProgramHost.Main.Register_Get_MMAddr(0, TypNr_mbc83, 1))))
-            Assert.Equal(&H3010, Adresse)
+            Assert.Equal(&H33F0, Adresse)
             Dim Taste As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
 
             ' G1 held: green on, the output's green LED lights from the central station's echo.

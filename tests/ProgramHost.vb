@@ -27,8 +27,11 @@ Public NotInheritable Class ProgramHost
         Directory.SetCurrentDirectory(Folder)
         ' A fresh start of the program: every module's fields get their initial values again.
         For Each T As Type In GetType(FENVEZO.frmMain).Assembly.GetTypes()
-            If T.IsDefined(GetType(StandardModuleAttribute), False) AndAlso T.TypeInitializer IsNot Nothing Then
-                T.TypeInitializer.Invoke(Nothing, Nothing)
+            If T.IsDefined(GetType(StandardModuleAttribute), False) Then
+                For Each Field As FieldInfo In T.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    If Not Field.IsLiteral And Not Field.IsInitOnly Then Field.SetValue(Nothing, Nothing)
+                Next
+                If T.TypeInitializer IsNot Nothing Then T.TypeInitializer.Invoke(Nothing, Nothing)
             End If
         Next
         Failure = Nothing
@@ -46,7 +49,9 @@ Public NotInheritable Class ProgramHost
         Dim Until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing And Now < Until And Failure Is Nothing
             Thread.Sleep(50)
-            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso f.tv_Strukturbaum.IsHandleCreated)
+            ' Under Mono InvokeRequired turns True only once frmMain_Load has run; before that Ui(...)
+            ' would run on the test's thread in the middle of the start.
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso f.InvokeRequired)
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
@@ -165,5 +170,10 @@ Public MustInherit Class ProgramTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ProgramHost.Stop()
+        Finish()
+    End Sub
+
+    ''' <summary>What a test class still has to end after the program has stopped.</summary>
+    Protected Overridable Sub Finish()
     End Sub
 End Class
