@@ -61,6 +61,9 @@ Public Class frmServo
         ' the flags are cleared at the end of Load for that reason.
         nud_servo_wert.Maximum = ServoRMax
 
+        ' Array ServoWeg füllen
+        servoweg_init()
+
         ' Default-Einstellung der Werte setzen
         nud_servo_step.Value = 1
 
@@ -78,8 +81,6 @@ Public Class frmServo
             End If
         End If
 
-        ' Array ServoWeg füllen
-        servoweg_init()
         ' Diagramm füllen
         servoweg_chart_fuellen(CInt(nud_servo_step.Value))
 
