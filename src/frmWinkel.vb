@@ -538,37 +538,18 @@ Public Class frmWinkel
         nud_mbc85_g15.Value = ModulGlobal(AktTyp, AktNr).mbc85.Winkel(15)
         nud_mbc85_g16.Value = ModulGlobal(AktTyp, AktNr).mbc85.Winkel(16)
 
-        ' The And result is nonzero when the bit is set, and VB converts that to True.
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H1I) Then
-            cb_mbc85_g1.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H20I) Then
-            cb_mbc85_g6.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H80I) Then
-            cb_mbc85_g8.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H100I) Then
-            cb_mbc85_g9.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H200I) Then
-            cb_mbc85_g10.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H400I) Then
-            cb_mbc85_g11.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H800I) Then
-            cb_mbc85_g12.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H1000I) Then
-            cb_mbc85_g13.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H2000I) Then
-            cb_mbc85_g14.Checked = True
-        End If
-        If (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H4000I) Then
-            cb_mbc85_g15.Checked = True
-        End If
+        ' The And result is nonzero when the bit is set, and VB converts that to True (zero to False,
+        ' so Verwerfen also clears a tick that is not stored).
+        cb_mbc85_g1.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H1I)
+        cb_mbc85_g6.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H20I)
+        cb_mbc85_g8.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H80I)
+        cb_mbc85_g9.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H100I)
+        cb_mbc85_g10.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H200I)
+        cb_mbc85_g11.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H400I)
+        cb_mbc85_g12.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H800I)
+        cb_mbc85_g13.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H1000I)
+        cb_mbc85_g14.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H2000I)
+        cb_mbc85_g15.Checked = (ModulGlobal(AktTyp, AktNr).mbc85.IstGleis And &H4000I)
 
         ' Initial is cleared before ColorWhite runs. ColorWhite changes only colour and Enabled,
         ' which raise neither ValueChanged nor CheckedChanged.
