@@ -9,6 +9,10 @@ Public Class frmLoks
         Me.nud_lok_nr.Value = 1
 
         If definitionen.AktTyp = 10 Then
+            ' The line above raises no ValueChanged (the designer set 1). A new instance read loco 1
+            ' when its designer code raised the Minimum (its timer runs); the one made at the start,
+            ' whose timer frmMain_Load stopped, did not: read it here.
+            If Not Timer_Refresh.Enabled Then btn_Refresh_Click(sender, e)
         End If
 
     End Sub
