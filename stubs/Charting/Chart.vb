@@ -12,6 +12,19 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class NamedList(Of T As {ChartNamedElement})
         Inherits Collection(Of T)
 
+        ''' <summary>The chart that shows the elements: it is drawn again when they are cleared or added.</summary>
+        Friend Owner As Control
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As T)
+            MyBase.InsertItem(index, item)
+            Owner?.Invalidate()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            Owner?.Invalidate()
+        End Sub
+
         Default Public Overloads ReadOnly Property Item(ByVal name As String) As T
             Get
                 For Each Element As T In Me
@@ -99,6 +112,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
             BackColor = Color.White
+            Series.Owner = Me
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
