@@ -27,8 +27,12 @@ Public NotInheritable Class ProgramHost
         Directory.SetCurrentDirectory(Folder)
         ' A fresh start of the program: every module's fields get their initial values again.
         For Each T As Type In GetType(FENVEZO.frmMain).Assembly.GetTypes()
-            If T.IsDefined(GetType(StandardModuleAttribute), False) AndAlso T.TypeInitializer IsNot Nothing Then
-                T.TypeInitializer.Invoke(Nothing, Nothing)
+            If T.IsDefined(GetType(StandardModuleAttribute), False) Then
+                ' Fields without an initial value too (AktTyp, AktNr, ...), as in a new process.
+                For Each F As FieldInfo In T.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    If Not F.IsLiteral AndAlso Not F.IsInitOnly Then F.SetValue(Nothing, Nothing)
+                Next
+                If T.TypeInitializer IsNot Nothing Then T.TypeInitializer.Invoke(Nothing, Nothing)
             End If
         Next
         Failure = Nothing
@@ -60,8 +64,18 @@ Public NotInheritable Class ProgramHost
         CloseDialogs()
         Post(Sub() Main.Close())
         Dim Until As Date = Now.AddSeconds(30)
+        Dim Again As Date = Now.AddSeconds(5)
         Do While UiThread.IsAlive And Now < Until
             CloseDialogs()
+            ' A close that came while a message box was up (e.g. "TCP-Fehler" once the stand-in is
+            ' gone) is lost: ask again.
+            If Now > Again Then
+                Again = Now.AddSeconds(5)
+                Try
+                    Post(Sub() If Not Main.IsDisposed AndAlso Main.Visible Then Main.Close())
+                Catch ex As Exception
+                End Try
+            End If
             Thread.Sleep(50)
         Loop
         Main = Nothing
@@ -123,6 +137,17 @@ Public NotInheritable Class ProgramHost
         Loop While Now < Until
         Return Nothing
     End Function
+
+    ''' <summary>Waits for the file dialog (Mono's own window), types path as the file name and presses Open or Save.</summary>
+    Public Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal path As String)
+        Dim Field As Func(Of String, Object) = Function(name) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+        Dim Button As Button = CType(Field("openSaveButton"), Button)
+        Assert.True(WaitFor(Function() Button.Visible))
+        Ui(Sub()
+               CType(Field("fileNameComboBox"), ComboBox).Text = path
+               Button.PerformClick()
+           End Sub)
+    End Sub
 
     ''' <summary>Closes every open message box and modal dialog.</summary>
     Public Shared Sub CloseDialogs()
