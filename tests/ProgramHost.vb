@@ -83,13 +83,20 @@ Public NotInheritable Class ProgramHost
     End Sub
 
     ''' <summary>Runs f on the UI thread and returns its value (through the tree: under Mono the main
-    ''' form itself does not know its thread and would run f on the caller's).</summary>
+    ''' form itself does not know its thread and would run f on the caller's). A UI thread that does
+    ''' not get to it within a minute fails the test instead of hanging the run.</summary>
     Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.tv_Strukturbaum.Invoke(f), T)
+        If Not Main.tv_Strukturbaum.InvokeRequired Then Return f()
+        Dim Pending As IAsyncResult = Main.tv_Strukturbaum.BeginInvoke(f)
+        If Not Pending.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("The program's UI thread did not answer.")
+        Return CType(Main.tv_Strukturbaum.EndInvoke(Pending), T)
     End Function
 
     Public Shared Sub Ui(ByVal a As Action)
-        Main.tv_Strukturbaum.Invoke(a)
+        Ui(Function()
+               a()
+               Return True
+           End Function)
     End Sub
 
     ''' <summary>Queues a on the UI thread without waiting, for steps that open a modal dialog.</summary>
@@ -124,17 +131,23 @@ Public NotInheritable Class ProgramHost
     Public Shared Function Answer(ByVal result As DialogResult, Optional ByVal seconds As Integer = 20) As String
         Dim Until As Date = Now.AddSeconds(seconds)
         Do
+            Dim Box As Form = Nothing
             Dim Text As String = Ui(Function()
                                         For Each f As Form In Application.OpenForms
                                             If f.GetType() Is MessageBoxType AndAlso f.Visible Then
                                                 Dim Shown As String = f.Text & ": " & CStr(MessageBoxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                                                 f.DialogResult = result
+                                                Box = f
                                                 Return Shown
                                             End If
                                         Next
                                         Return Nothing
                                     End Function)
-            If Text IsNot Nothing Then Return Text
+            ' Returns once the box is gone, so the next step runs after the program has gone on.
+            If Text IsNot Nothing Then
+                WaitFor(Function() Not Box.Visible)
+                Return Text
+            End If
             Thread.Sleep(100)
         Loop While Now < Until
         Return Nothing
