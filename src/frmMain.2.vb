@@ -48,6 +48,9 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
 
+        ' Stopped before Close, which disposes frmLoks: a later frmLoks would make a new one, whose
+        ' first loco request goes out on the open link while it is being closed.
+        frmLoks.Timer_Refresh.Stop()
         Try
             frmLoks.Close()
         Catch ex As Exception
@@ -66,8 +69,6 @@ Partial Public Class frmMain
         tm_Alive.Stop()
         tm_Neu.Stop()
 
-        frmLoks.Timer_Refresh.Stop()
-
         DB_KomPara_Speichern()
 
         DB_Modul_Speichern(0)
@@ -82,6 +83,7 @@ Partial Public Class frmMain
                 RS232ThreadReceive.Abort()
             End If
             RS232Client.Close()
+            COMLogFileSchliessen()
         End If
 
         If BTThreadIsActive = True Then
@@ -92,6 +94,7 @@ Partial Public Class frmMain
                 BTThreadReceive.Abort()
             End If
             BTClient.Close()
+            COMLogFileSchliessen()
         End If
 
         ' TCP waits up to 4 s and aborts only if the thread is still running.
@@ -107,6 +110,7 @@ Partial Public Class frmMain
                 TCPclient.Close()
             Catch ex As Exception
             End Try
+            COMLogFileSchliessen()
         End If
 
     End Sub

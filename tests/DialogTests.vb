@@ -39,28 +39,28 @@ Public Class DialogTests
     Public Sub ServoCurveShowsTheModulesMemoryAndOkWritesIt()
         Using Zentrale As New StandIn()
             Dim S As frmServo = OpenServo(Zentrale)
-            ' Servo 1 of the stand-in: centre &H5A (90), stops 40 and 45, so the chart shows the stored
-            ' value - 30 held within 20..105; its curve starts at 25 and ends beyond the right stop.
-            Dim Curve As Integer() = Bytes(Zentrale.Peek(Servo, MBC_84_S_SVWEG, 240)).Select(Function(v) Math.Min(Math.Max(v - 30, 20), 105)).ToArray()
+            ' Servo 1 of the stand-in: centre &H5A (90), stops 10 and 20, so the chart shows the stored
+            ' value - 30 held within 50..80; its curve starts at 55 and ends beyond the right stop.
+            Dim Curve As Integer() = Bytes(Zentrale.Peek(Servo, MBC_84_S_SVWEG, 240)).Select(Function(v) Math.Min(Math.Max(v - 30, 50), 80)).ToArray()
             Assert.Equal(Curve, Chart(S))
-            Assert.Equal(105, Curve(239))
-            Assert.Equal(25, ProgramHost.Ui(Function() CInt(S.nud_servo_wert.Value)))
+            Assert.Equal(80, Curve(239))
+            Assert.Equal(55, ProgramHost.Ui(Function() CInt(S.nud_servo_wert.Value)))
 
             ProgramHost.Ui(Sub()
                                S.nud_servo_step.Value = 100
-                               S.nud_servo_wert.Value = 90
+                               S.nud_servo_wert.Value = 75
                            End Sub)
-            Assert.Equal(90, Chart(S)(99))
+            Assert.Equal(75, Chart(S)(99))
             Assert.Equal("Update", ProgramHost.Ui(Function() S.btn_servo_ok.Text))
             ProgramHost.Ui(Sub() S.btn_servo_verwerfen.PerformClick())
             Assert.Equal(Curve, Chart(S))
             Assert.Equal(Curve(99), ProgramHost.Ui(Function() CInt(S.nud_servo_wert.Value)))
 
-            ProgramHost.Ui(Sub() S.nud_servo_wert.Value = 90)
+            ProgramHost.Ui(Sub() S.nud_servo_wert.Value = 75)
             Dim From As Integer = Zentrale.LineCount
             ProgramHost.Ui(Sub() S.btn_servo_ok.PerformClick())
             Assert.NotNull(Zentrale.WaitLine("eeprom Servo Weiche " & EE_84_SERVOSWEG, 30, From))
-            Curve(99) = 90
+            Curve(99) = 75
             Assert.Equal(String.Join(" ", Curve.Select(Function(v) (v + 30).ToString("X2"))), Zentrale.Peek(Servo, MBC_84_S_SVWEG, 240))
             Assert.False(ProgramHost.Ui(Function() S.Visible))
         End Using

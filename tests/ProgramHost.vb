@@ -28,9 +28,8 @@ Public NotInheritable Class ProgramHost
         ' A fresh start of the program: every module's fields get their initial values again.
         For Each T As Type In GetType(FENVEZO.frmMain).Assembly.GetTypes()
             If T.IsDefined(GetType(StandardModuleAttribute), False) Then
-                ' Fields without an initial value too (AktTyp, AktNr, ...), as in a new process.
-                For Each F As FieldInfo In T.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
-                    If Not F.IsLiteral AndAlso Not F.IsInitOnly Then F.SetValue(Nothing, Nothing)
+                For Each Field As FieldInfo In T.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    If Not Field.IsLiteral And Not Field.IsInitOnly Then Field.SetValue(Nothing, Nothing)
                 Next
                 If T.TypeInitializer IsNot Nothing Then T.TypeInitializer.Invoke(Nothing, Nothing)
             End If
@@ -50,7 +49,9 @@ Public NotInheritable Class ProgramHost
         Dim Until As Date = Now.AddSeconds(60)
         Do While Main Is Nothing And Now < Until And Failure Is Nothing
             Thread.Sleep(50)
-            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+            ' Under Mono InvokeRequired turns True only once frmMain_Load has run; before that Ui(...)
+            ' would run on the test's thread in the middle of the start.
+            Main = Application.OpenForms.OfType(Of FENVEZO.frmMain)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible AndAlso f.InvokeRequired)
         Loop
         If Failure IsNot Nothing Then Throw New Exception("The program failed to start", Failure)
         Assert.NotNull(Main)
@@ -81,13 +82,14 @@ Public NotInheritable Class ProgramHost
         Main = Nothing
     End Sub
 
-    ''' <summary>Runs f on the UI thread and returns its value.</summary>
+    ''' <summary>Runs f on the UI thread and returns its value (through the tree: under Mono the main
+    ''' form itself does not know its thread and would run f on the caller's).</summary>
     Public Shared Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
+        Return CType(Main.tv_Strukturbaum.Invoke(f), T)
     End Function
 
     Public Shared Sub Ui(ByVal a As Action)
-        Main.Invoke(a)
+        Main.tv_Strukturbaum.Invoke(a)
     End Sub
 
     ''' <summary>Queues a on the UI thread without waiting, for steps that open a modal dialog.</summary>
@@ -189,5 +191,10 @@ Public MustInherit Class ProgramTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ProgramHost.Stop()
+        Finish()
+    End Sub
+
+    ''' <summary>What a test class still has to end after the program has stopped.</summary>
+    Protected Overridable Sub Finish()
     End Sub
 End Class
