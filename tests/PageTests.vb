@@ -67,7 +67,7 @@ Public Class PageTests
     <InlineData(TypNr_mbc82, "nud_mbc82_GFPSW1 nud_mbc82_GFPSW2 nud_mbc82_Latenz", "1 2 200", "nud_mbc82_Latenz", 400, "1 2 400", 3, "07")>
     <InlineData(TypNr_mbc83, "gb_mbc83_CH1_txt_Adresse gb_mbc83_CH4_txt_Adresse nud_mbc83_Aus nud_mbc83_Dimmer gb_mbc83_CH1_clb_Typ gb_mbc83_CH2_clb_Typ gb_mbc83_CH1_nud_TIO gb_mbc83_CH2_nud_TIO gb_mbc83_CH4_nud_TIO",
                 "1009 1012 1000 10 1 2 50 100 200", "gb_mbc83_CH2_nud_TIO", 250, "1009 1012 1000 10 1 2 50 250 200", 7, "05 19 0F 14")>
-    <InlineData(TypNr_mbc84, "txt_mbc84_adr_1 txt_mbc84_adr_4 nud_mbc84_Links_CH1 nud_mbc84_Rechts_CH1 nud_mbc84_Step_CH4 nud_mbc84_Rueck", "1013 1016 10 20 4 1", "nud_mbc84_Rueck", 0, "1013 1016 10 20 4 0", 3, "00")>
+    <InlineData(TypNr_mbc84, "txt_mbc84_adr_1 txt_mbc84_adr_4 nud_mbc84_Links_CH1 nud_mbc84_Rechts_CH1 nud_mbc84_Step_CH4 nud_mbc84_Rueck", "17 20 40 45 10 1", "nud_mbc84_Rueck", 0, "17 20 40 45 10 0", 3, "00")>
     <InlineData(TypNr_mbc85, "nud_mbc85_S88ModNr txt_mbc85_BusNr txt_mbc85_kontakt1cs2 txt_mbc85_kontakt2cs2 nud_mbc85_T_P01 nud_mbc85_T_P11 nud_mbc85_MMLok nud_mbc85_MMSpeed",
                 "40 2 2129 2144 250 100 5 100", "nud_mbc85_MMLok", 7, "40 2 2129 2144 250 100 7 100", 20, "07 64")>
     <InlineData(TypNr_mbc86, "nud_mbc86_S88ModNr txt_mbc86_BusNr txt_mbc86_kontakt1cs2 txt_mbc86_kontakt2cs2 nud_mbc86_T_P01 nud_mbc86_T_P08 nud_mbc86_MMLok", "33 2 2017 2032 150 150 3", "nud_mbc86_MMLok", 4, "33 2 2017 2032 150 150 4", 20, "04")>
