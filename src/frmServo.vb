@@ -262,6 +262,8 @@ Public Class frmServo
         FLAG_ChangeView = True
         ' Wert des Servopunktes setzen
         nud_servo_wert.Value = ServoWeg(CInt(nud_servo_step.Value - 1))
+        ' Bei gleichem Wert wird ValueChanged nicht ausgelöst: Flag hier zurücksetzen
+        FLAG_ChangeView = False
 
         ' Diagramm füllen
         servoweg_chart_fuellen(CInt(nud_servo_step.Value))

@@ -12,16 +12,22 @@ Module utils
     End Function
 
     ''' <summary>
-    ''' Searches the nodes and their children for the node whose FullPath is path, or returns
-    ''' Nothing.
+    ''' Searches the nodes and their children for a node whose FullPath is path, or returns
+    ''' Nothing. Of several such nodes it returns the one after the tree's selected node,
+    ''' wrapping round to the first, so that repeated calls reach each of them.
     ''' </summary>
     Public Function FindNode(ByVal nodes As TreeNodeCollection, ByVal path As String) As TreeNode
-        For Each Node As TreeNode In nodes
-            If Node.FullPath = path Then Return Node
-            Dim Found As TreeNode = FindNode(Node.Nodes, path)
-            If Found IsNot Nothing Then Return Found
-        Next
-        Return Nothing
+        Dim Found As New List(Of TreeNode)
+        CollectNodes(nodes, path, Found)
+        If Found.Count = 0 Then Return Nothing
+        Return Found((Found.IndexOf(Found(0).TreeView.SelectedNode) + 1) Mod Found.Count)
     End Function
+
+    Private Sub CollectNodes(ByVal nodes As TreeNodeCollection, ByVal path As String, ByVal found As List(Of TreeNode))
+        For Each Node As TreeNode In nodes
+            If Node.FullPath = path Then found.Add(Node)
+            CollectNodes(Node.Nodes, path, found)
+        Next
+    End Sub
 
 End Module

@@ -7,16 +7,21 @@ Public Class AdressenTests
 
     ''' <summary>The stand-in with an mbc-85 at S88 number 12, an mbc-88 at 7 and an mbc-83 and mbc-84 at Loc-IDs 0x0123 and 0x0456.</summary>
     Private Shared Function Zentrale() As StandIn
-        Dim Moduls As String = Path.Combine(ProgramHost.Folder, "module.txt")
-        File.WriteAllLines(Moduls, New String() {
+        Return Zentrale(TypNr_mbc84, 1,
             "modul mbc-85 8501 0000000000008501 102 010100 Drehscheibe", "mem " & MBC_85_S88_H & " 00 0C",
             "modul mbc-88 8801 0000000000008801 102 010000 Bahnhof Nord", "mem " & MBC_88_S88_H & " 00 07",
             "modul mbc-83 8301 0000000000008301 104 010200 Lichtsignale", "mem " & MBC_83_MM_H & " 01 23",
-            "modul mbc-84 8401 0000000000008401 103 010100 Servo Weiche", "mem " & MBC_84_MM_H & " 04 56"})
+            "modul mbc-84 8401 0000000000008401 103 010100 Servo Weiche", "mem " & MBC_84_MM_H & " 04 56")
+    End Function
+
+    ''' <summary>The stand-in with the given module.txt lines, connected until anzahl modules of type typ are registered.</summary>
+    Private Shared Function Zentrale(ByVal typ As Integer, ByVal anzahl As Integer, ByVal ParamArray lines As String()) As StandIn
+        Dim Moduls As String = Path.Combine(ProgramHost.Folder, "module.txt")
+        File.WriteAllLines(Moduls, lines)
         Dim Started As New StandIn("--modules", Moduls)
         ProgramHost.Start()
         Started.ConnectTcp()
-        Assert.True(ProgramHost.WaitFor(Function() ModulGlobal(TypNr_mbc84, 0).ModulAnzahl = 1, 30))
+        Assert.True(ProgramHost.WaitFor(Function() ModulGlobal(typ, 0).ModulAnzahl = anzahl, 30))
         Return Started
     End Function
 
@@ -73,6 +78,29 @@ Public Class AdressenTests
             Assert.Equal(TypNr_mbc83, AktTyp)
             Assert.Equal(1, AktNr)
             Assert.True(ProgramHost.Ui(Function() ProgramHost.Main.tab_Module.TabPages.Contains(ProgramHost.Main.tab_mbc83)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EachRowOfTwoSameNamedModulesJumpsToItsOwnModule()
+        Using Stand As StandIn = Zentrale(TypNr_mbc88, 2,
+            "modul mbc-88 8801 0000000000008801 102 010000 Bahnhof Nord", "mem " & MBC_88_S88_H & " 00 07",
+            "modul mbc-88 8802 0000000000008802 102 010000 Bahnhof Nord", "mem " & MBC_88_S88_H & " 00 09")
+            For i As Integer = 1 To 2
+                Dim Nr As Integer = i
+                ProgramHost.Ui(Sub() ProgramHost.Main.tv_Strukturbaum.SelectedNode = ProgramHost.Main.tv_Strukturbaum.Nodes(0).Nodes(TypNr_mbc88 - 1).Nodes(Nr - 1))
+                Assert.True(ProgramHost.WaitFor(Function() ModulGlobal(TypNr_mbc88, Nr).ModulStatus = 2, 60))
+            Next
+            ProgramHost.Ui(Sub() ProgramHost.Main.tab_Control.SelectedTab = ProgramHost.Main.tab_Adressen)
+            ProgramHost.Ui(Sub() ProgramHost.Main.btn_AdressenS88Base.PerformClick())
+
+            Dim Grid As DataGridView = ProgramHost.Main.dgv_AdressenS88Base
+            For i As Integer = 0 To 1
+                Dim Row As Integer = i
+                Dim Jump As IAsyncResult = ProgramHost.Main.BeginInvoke(Sub() Click(Grid, Row))
+                Assert.True(Jump.AsyncWaitHandle.WaitOne(10000))
+                Assert.Equal(ProgramHost.Ui(Function() CInt(Grid.Rows(Row).Cells(3).Value)), AktNr)
+            Next
         End Using
     End Sub
 

@@ -67,6 +67,22 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub AnEditAfterSteppingOntoAnEqualValueIsWrittenByOk()
+        Using Zentrale As New StandIn()
+            Dim S As frmServo = OpenServo(Zentrale)
+            ' Steps 1 and 5 both hold 25: stepping alone is no change.
+            ProgramHost.Ui(Sub() S.nud_servo_step.Value = 5)
+            Assert.NotEqual("Update", ProgramHost.Ui(Function() S.btn_servo_ok.Text))
+
+            ProgramHost.Ui(Sub() S.nud_servo_wert.Value = 70)
+            Dim From As Integer = Zentrale.LineCount
+            ProgramHost.Ui(Sub() S.btn_servo_ok.PerformClick())
+            Assert.NotNull(Zentrale.WaitLine("eeprom Servo Weiche " & EE_84_SERVOSWEG, 30, From))
+            Assert.Equal((70 + 30).ToString("X2"), Zentrale.Peek(Servo, MBC_84_S_SVWEG + 4, 1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ServoCurveIsSavedToAFileAndLoadedAgain()
         Dim Datei As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "FENVEZO", "Servos", "test-" & Guid.NewGuid().ToString("N") & ".txt")
         Try

@@ -47,8 +47,10 @@ Module Zentrale
         Listener.Start()
         StartThread(Sub() Accept(Listener))
         For Each Device As String In Serials
-            Dim Stream As New FileStream(Device, FileMode.Open, FileAccess.ReadWrite)
-            StartThread(Sub() Serve(Stream))
+            ' Two streams: under Mono a write on a read-write FileStream after a read sends the read bytes again.
+            Dim Input As New FileStream(Device, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Dim Output As New FileStream(Device, FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+            StartThread(Sub() Serve(Input, Output))
         Next
         Console.WriteLine("listening on 127.0.0.1:" & Port & " with " & Moduls.Count & " modules")
 
@@ -98,12 +100,12 @@ Module Zentrale
     End Sub
 
     ' A serial link carries each frame as a text line of 13 hex bytes.
-    Private Sub Serve(ByVal stream As FileStream)
-        Dim Reader As New StreamReader(stream)
+    Private Sub Serve(ByVal input As FileStream, ByVal output As FileStream)
+        Dim Reader As New StreamReader(input)
         Dim Send As Action(Of Byte()) = Sub(frame)
                                             Dim Line As Byte() = Text.Encoding.ASCII.GetBytes(BitConverter.ToString(frame).Replace("-", " ") & vbLf)
-                                            stream.Write(Line, 0, Line.Length)
-                                            stream.Flush()
+                                            output.Write(Line, 0, Line.Length)
+                                            output.Flush()
                                         End Sub
         SyncLock Gate
             Links.Add(Send)
