@@ -6,7 +6,7 @@
 '   mono Zentrale.exe [port] [--serial PATH]... [--modules FILE]
 '
 ' Commands on standard input: list | unplug N | plug N | s88 MODNR BIT 0/1 | peek N ADDR [COUNT]
-' (N is the module's line number in the module file, from 1).
+' (N is the module's place among the modul lines of the module file, from 1).
 Module Zentrale
 
     Private ReadOnly Gate As New Object
