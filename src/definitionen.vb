@@ -167,7 +167,7 @@ Module definitionen
     ' Bilder ........................................................................................................................
     Public ImROT As Image
     Public ImGRUEN As Image
-    Public ImGRAU As Image
+    Public ImGRAU As Image = My.Resources.img_grau
     Public ImGELB As Image
     Public ImGLEIS As Image
     Public ImMODUL As Image
@@ -178,7 +178,7 @@ Module definitionen
     Public ImImpuls As Image
     Public ImWechsel As Image
     Public ImStartUp As Image
-    Public ImX As Image
+    Public ImX As Image = My.Resources.img_x_black
     Public MenueImage As New ImageList
 
     ' Nachrichten: 13 Bytes als Text "XX " je Byte, 38 Zeichen ...................................................................

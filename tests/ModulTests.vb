@@ -41,6 +41,8 @@ Public Class ModulTests
                 ' The mbc-85 has 12 LEDs and no outputs.
                 Assert.True(ProgramHost.Ui(Function() .pic_Status_LED01.Visible And .pic_Status_LED13.Visible And .pic_Status_LED11.Visible))
                 Assert.False(ProgramHost.Ui(Function() .pic_Status_LED12.Visible Or .pic_Status_LED14.Visible Or .pic_Status_ASM01.Visible))
+                ' Its LEDs are grey (Register_Init loads ImGRAU again, so the pixels are compared).
+                Assert.True(ProgramHost.Ui(Function() CType(.pic_Status_LED01.Image, Bitmap).GetPixel(0, 0) = CType(ImGRAU, Bitmap).GetPixel(0, 0)))
                 Assert.Equal("-/-", ProgramHost.Ui(Function() .txt_ParameterName.Text))
 
                 ProgramHost.Ui(Sub() .tv_Strukturbaum.SelectedNode = .tv_Strukturbaum.Nodes(0))
