@@ -30,6 +30,7 @@ Module datenbanken
                 KomPara.Close()
             End If
         Catch ex As Exception
+            If KomPara IsNot Nothing Then KomPara.Close()
         End Try
 
         'Standardwerte falls File noch nicht existierte, nicht geschrieben wurde und Werte leer sind !!!
@@ -225,10 +226,10 @@ Module datenbanken
             DB.Close()
         Else
             ' Neue Datenbank -> DBVersion anlegen
-            DBVersion = DateString & TimeOfDay
-            ' DateString is MM-dd-yyyy and the time follows directly. With a two-digit 24-hour
-            ' hh:mm:ss time, 03-15-2024 14:30:05 becomes "031524143005": month, day, last two year
-            ' digits, hour, minutes and seconds. A single-digit hour shifts these positions.
+            DBVersion = DateString & TimeString
+            ' DateString is MM-dd-yyyy and the time follows directly as two-digit 24-hour
+            ' hh:mm:ss, so 03-15-2024 14:30:05 becomes "031524143005": month, day, last two year
+            ' digits, hour, minutes and seconds.
             DBVersion = Mid(DBVersion, 1, 2) + Mid(DBVersion, 4, 2) + Mid(DBVersion, 9, 4) + Mid(DBVersion, 14, 2) + Mid(DBVersion, 17, 2)
         End If
 
@@ -320,7 +321,7 @@ Module datenbanken
             End If
 
             ' Neue Datenbank -> DBVersion anlegen
-            DBVersion = DateString & TimeOfDay
+            DBVersion = DateString & TimeString
             DBVersion = Mid(DBVersion, 1, 2) + Mid(DBVersion, 4, 2) + Mid(DBVersion, 9, 4) + Mid(DBVersion, 14, 2) + Mid(DBVersion, 17, 2)
 
             ' Datenbankversions-Messages neu berechnen
@@ -371,7 +372,7 @@ Module datenbanken
         frmServo.OpenFileDialogServo.FilterIndex = 2
 
         If frmServo.OpenFileDialogServo.ShowDialog() = DialogResult.OK Then
-            DB = New System.IO.FileStream(frmServo.OpenFileDialogServo.FileName, IO.FileMode.Open)
+            DB = New System.IO.FileStream(frmServo.OpenFileDialogServo.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             DBReader = New System.IO.StreamReader(DB)
 
             Zaehler = 0
@@ -389,7 +390,7 @@ Module datenbanken
                     Exit Sub
                 End Try
 
-                If FormHEX("0", 2, Zaehler) <> Left$(TextReadIn, 2) Then
+                If FormHEX("0", 2, Zaehler) <> Left$(TextReadIn, 2) OrElse Not Integer.TryParse(Right$(TextReadIn, 2), System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, 0) Then
                     MsgBox(Sprachen(25, 5) + Str(Zaehler) + " !", MsgBoxStyle.OkCancel, Sprachen(25, 1))
                     DBReader.Close()
                     DB.Close()

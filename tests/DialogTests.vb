@@ -110,14 +110,16 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub ServoFileWithAWrongIndexOrAValueAbove78IsRefused()
+    Public Sub ServoFileWithAWrongIndexOrAValueNotHexOrAbove78IsRefused()
         Dim Index As String = Path.Combine(ProgramHost.Folder, "index.txt")
         File.WriteAllLines(Index, {"00;3C", "01;3C", "02;3C", "04;3C"})
+        Dim Text As String = Path.Combine(ProgramHost.Folder, "text.txt")
+        File.WriteAllLines(Text, {"00;3C", "01;Weiche"})
         Dim Wert As String = Path.Combine(ProgramHost.Folder, "wert.txt")
         File.WriteAllLines(Wert, {"00;3C", "01;3C", "02;78", "03;79"})
         Using Zentrale As New StandIn()
             Dim S As frmServo = OpenServo(Zentrale)
-            For Each Fall In {({Index, Sprachen(25, 5) & " 3 !"}), ({Wert, Sprachen(25, 6) & " 3 " & Sprachen(25, 7) & " 121 " & Sprachen(25, 8)})}
+            For Each Fall In {({Index, Sprachen(25, 5) & " 3 !"}), ({Text, Sprachen(25, 5) & " 1 !"}), ({Wert, Sprachen(25, 6) & " 3 " & Sprachen(25, 7) & " 121 " & Sprachen(25, 8)})}
                 ProgramHost.Post(Sub() S.btn_servo_laden.PerformClick())
                 ProgramHost.ChooseFile(ProgramHost.Ui(Function() S.OpenFileDialogServo), Fall(0))
                 Assert.Equal(Sprachen(25, 1) & ": " & Fall(1), ProgramHost.Answer(DialogResult.OK))
