@@ -166,7 +166,7 @@ Partial Public Class frmMain
                     Next i
                     If FLAG_Neu_Busy And ModulGlobal(NeuTyp, 0).ModulAnzahl <= 256 Then 'Modul noch nicht in Modultabelle enthalten, also neu!!!
                         AktKanal = ModulGlobal(NeuTyp, 0).ModulAnzahl   'Anzahl Module in Tabelle
-                        If AktKanal <= MaxNr Then
+                        If AktKanal < MaxNr Then
                             ' The first 8 GUID characters plus a two-digit address give 10
                             ' characters, which is what the split into ModulMsgGUiD below expects.
                             AktGuiD = Strings.Left(AktGuiD, 8)
