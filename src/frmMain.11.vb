@@ -114,7 +114,7 @@ Partial Public Class frmMain
             Page = 1
             Index = 1
 
-            FileRead = New FileStream(ofd_Oeffnen.FileName, FileMode.Open)
+            FileRead = New FileStream(ofd_Oeffnen.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             StreamRead = New StreamReader(FileRead)
 
             Upgrade = StreamRead.ReadLine
@@ -163,7 +163,7 @@ Partial Public Class frmMain
                 File.Delete(PfadTemp & "test.hex")
             End If
 
-            FileRead = New FileStream(ofd_Oeffnen.FileName, FileMode.Open)
+            FileRead = New FileStream(ofd_Oeffnen.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             StreamRead = New StreamReader(FileRead)
 
             FileWrite = New FileStream(PfadTemp & "test.hex", FileMode.Create)
