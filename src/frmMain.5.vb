@@ -279,9 +279,9 @@ Partial Public Class frmMain
         SWM = Val(Microsoft.VisualBasic.Left(ModulGlobal(AktTyp, AktNr).ModulSW, 1)) * 100 + Val(Microsoft.VisualBasic.Right(ModulGlobal(AktTyp, AktNr).ModulSW, 2))
         ' The Upgrade argument only sets an upper limit. The version checks can switch the button
         ' off but never on when the caller passed False.
-        If HWC < HWM Then
+        If HWC > HWM Then
             btn_ControlUpgrade.Enabled = Upgrade
-        ElseIf SWC <= SWM Then
+        ElseIf SWC > SWM Then
             btn_ControlUpgrade.Enabled = Upgrade
         Else
             btn_ControlUpgrade.Enabled = False

@@ -196,6 +196,23 @@ Public Class ModulTests
     End Sub
 
     <Fact>
+    Public Sub UpgradeIsOfferedOnlyToAModuleOlderThanTheCard()
+        ' The card (row 0) of mbc-80 holds HW 17.02.01 and SW 1.05.
+        Dim Moduls As String = Path.Combine(ProgramHost.Folder, "module.txt")
+        File.WriteAllLines(Moduls, {"modul mbc-80 8001 0000000000008001 105 170201 Aktuell", "modul mbc-80 8002 0000000000008002 104 170201 Veraltet"})
+        Using Zentrale As New StandIn("--modules", Moduls)
+            ProgramHost.Start()
+            Zentrale.ConnectTcp()
+            Assert.True(ProgramHost.WaitFor(Function() ModulGlobal(TypNr_mbc80, 0).ModulAnzahl = 2, 30))
+            For Each Fall In {(1, False), (2, True)}
+                ProgramHost.Ui(Sub() ProgramHost.Main.tv_Strukturbaum.SelectedNode = Knoten(TypNr_mbc80).Parent.Nodes(Fall.Item1 - 1))
+                Assert.True(ProgramHost.WaitFor(Function() ModulGlobal(TypNr_mbc80, Fall.Item1).ModulStatus = 2 AndAlso FLAG_Refresh_Acomplished, 30))
+                Assert.Equal(Fall.Item2, ProgramHost.Ui(Function() ProgramHost.Main.btn_ControlUpgrade.Enabled))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VerwerfenCancelsARunningUpgrade()
         Dim Datei As String = Path.Combine(ProgramHost.Folder, "mbc80.hex")
         File.WriteAllText(Datei, "mbc-80" & vbLf & New String("A"c, MBC_BOOT_PGSZ * 200) & vbLf)
