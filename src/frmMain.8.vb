@@ -117,7 +117,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Statusleiste_Init()
-        stp_RS232.Text = "RS232: " & 2
+        stp_RS232.Text = "RS232: " & Sprachen(1, 2)
         stp_BT.Text = "BT: " & Sprachen(1, 2)
         stp_Refresh.Text = Sprachen(1, 5)
         stp_Upgrade.Text = Sprachen(1, 16)
@@ -287,7 +287,7 @@ Partial Public Class frmMain
                 Befehl.D7 = Mid([text], 37, 2)
                 Befehl.Msg = [text]
 
-                If ((Mid([text], 4, 2) = "31") And (Mid([text], 16, 2) = "43") And (Mid([text], 19, 2) = "53") And (Mid([text], 22, 2) = "32")) Or (Mid([text], 22, 2) = "33") Then
+                If (Mid([text], 4, 2) = "31") And (Mid([text], 16, 2) = "43") And (Mid([text], 19, 2) = "53") And ((Mid([text], 22, 2) = "32") Or (Mid([text], 22, 2) = "33")) Then
                     FLAG_CS2_Active = True
                 End If
 
