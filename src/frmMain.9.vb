@@ -199,7 +199,7 @@ Partial Public Class frmMain
             If Val("&H" & MsgID) = &H10 Or Val("&H" & MsgID) = &H11 Then
                 MsgLine2 = MsgLine2 & "Loc-ID: 0x" & MsgD0 & MsgD1 & MsgD2 & MsgD3
                 MsgLine2 = MsgLine2 & " CV: 0x" & MsgD4 & MsgD5
-                MsgLine2 = MsgLine2 & " W1: 0x" & MsgD6 & " W1: 0x" & MsgD7
+                MsgLine2 = MsgLine2 & " W1: 0x" & MsgD6 & " W2: 0x" & MsgD7
             End If
             If Val("&H" & MsgID) = &H16 Or Val("&H" & MsgID) = &H17 Then
                 ' D2 = "18" marks an FENVEZO sub-command in D3 instead of an accessory address. D3
