@@ -331,15 +331,15 @@ Module mbc_90_md
         ' FLAG_Prog_Index, set by AddrSet or TimeSet, decides which block goes to the module. Each
         ' edit locks the other group, so only one block is pending at a time.
         If FLAG_Prog_Index = PROG_INDEX_S88ModNr Then
-            MODULADRESSE_H = MBC_88_S88_H
-            MODULADRESSE_L = MBC_88_S88_L
-            PROG_INDEX = EE_88_S88
+            MODULADRESSE_H = MBC_90_S88_H
+            MODULADRESSE_L = MBC_90_S88_L
+            PROG_INDEX = EE_90_S88
             ' Re-enabling before the transfer unlocks both groups and turns the Wheat fields back
             ' to white.
             mbc90_tabpage_aktivieren()
             ' S88ModNr Konvertierung
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_88_S88_H) = Mid$(ModulGlobal(AktTyp, AktNr).mbc90.S88ModNr, 3, 2)
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_88_S88_L) = Right$(ModulGlobal(AktTyp, AktNr).mbc90.S88ModNr, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_90_S88_H) = Mid$(ModulGlobal(AktTyp, AktNr).mbc90.S88ModNr, 3, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_90_S88_L) = Right$(ModulGlobal(AktTyp, AktNr).mbc90.S88ModNr, 2)
         End If
         If FLAG_Prog_Index = PROG_INDEX_S88Timing Then
             mbc90_tabpage_aktivieren()
