@@ -372,12 +372,12 @@ Module mbc_91_md
         Dim eeaddr As String = ""
 
         If FLAG_Prog_Index = PROG_INDEX_MMAddr Then
-            von = MBC_81_MM_H
-            bis = MBC_81_MM_L
-            eeaddr = EE_81_MMAddr
+            von = MBC_91_MM_H
+            bis = MBC_91_MM_L
+            eeaddr = EE_91_MMAddr
             mbc91_tabpage_aktivieren()
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc91.MMAddr, 3, 2)
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc91.MMAddr, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_91_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc91.MMAddr, 3, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_91_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc91.MMAddr, 2)
         End If
 
         If FLAG_Prog_Index = PROG_INDEX_MMTiming Then
@@ -395,19 +395,19 @@ Module mbc_91_md
         End If
 
         If FLAG_Prog_Index = PROG_INDEX_MMAus Then
-            von = MBC_83_AUS
-            bis = MBC_83_AUS
-            eeaddr = EE_83_AUS
+            von = MBC_91_AUS
+            bis = MBC_91_AUS
+            eeaddr = EE_91_AUS
             mbc91_tabpage_aktivieren()
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_83_AUS) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc91.MMAus / 10)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_91_AUS) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc91.MMAus / 10)
         End If
 
         If FLAG_Prog_Index = PROG_INDEX_MMRueck Then
-            von = MBC_83_RUECK
-            bis = MBC_83_RUECK
-            eeaddr = EE_83_RUECK
+            von = MBC_91_RUECK
+            bis = MBC_91_RUECK
+            eeaddr = EE_91_RUECK
             mbc91_tabpage_aktivieren()
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_83_RUECK) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc91.MMRueck)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_91_RUECK) = FormHEX("0", 2, ModulGlobal(AktTyp, AktNr).mbc91.MMRueck)
         End If
 
         If FLAG_Prog_Index = PROG_INDEX_MMArt Then
