@@ -2,7 +2,7 @@ Public Class mbc_modul_daten_typ_cl
 
     ' Definition der Modul-Typen-Variablen
     Private Shared TypIsActive                          As Boolean  = False                             ' TRUE, wenn mindestens eine Größe als Modultyp definiert wurde
-    Private Shared Bezeichner                           As String   = ""                                ' Bezeichner des Modul-Typen
+    Private Bezeichner                                  As String   = ""                                ' Bezeichner des Modul-Typen
 
     Private Image                                       As System.Drawing.Image                         ' Bild-Icon des Modul-Typen zur Darstellung
 
