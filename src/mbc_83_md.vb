@@ -540,14 +540,14 @@ Module mbc_83_md
         ' MM Addresse Programmierung
         If FLAG_Prog_Index = PROG_INDEX_MMAddr Then
 
-            TempArray_Start = MBC_81_MM_H
-            TempArray_Ende = MBC_81_MM_L
-            EE_Addr = EE_81_MMAddr
+            TempArray_Start = MBC_83_MM_H
+            TempArray_Ende = MBC_83_MM_L
+            EE_Addr = EE_83_MMAddr
             mbc83_tabpage_aktivieren()
             'SYS_ARRAY umformen
             'MMAddr
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc83.MMAddr, 3, 2)
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc83.MMAddr, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_83_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc83.MMAddr, 3, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_83_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc83.MMAddr, 2)
 
         End If
 

@@ -437,20 +437,20 @@ Module mbc_84_md
         EE_Nr = ""
 
         If FLAG_Prog_Index = PROG_INDEX_MMAddr Then
-            Wert_H = mbc_81_md.MBC_81_MM_H
-            Wert_L = mbc_81_md.MBC_81_MM_L
-            EE_Nr = mbc_81_md.EE_81_MMAddr
+            Wert_H = MBC_84_MM_H
+            Wert_L = MBC_84_MM_L
+            EE_Nr = EE_84_MMAddr
 
 
             'Dialogfunktion updaten
             mbc84_tabpage_aktivieren()
 
             'Archivfunktion updaten
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(mbc_81_md.MBC_81_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc84.MMAddr, 3, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_84_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc84.MMAddr, 3, 2)
             ' When MMAddr is "&h" followed by four hex digits, the line above takes characters 3
             ' and 4 as the high byte and this line the last two as the low byte; "&h33FC" gives
             ' "33" and "FC".
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(mbc_81_md.MBC_81_MM_L) = Microsoft.VisualBasic.Right(ModulGlobal(AktTyp, AktNr).mbc84.MMAddr, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_84_MM_L) = Microsoft.VisualBasic.Right(ModulGlobal(AktTyp, AktNr).mbc84.MMAddr, 2)
 
         End If
 

@@ -136,16 +136,14 @@ Module mbc_87_md
 
         If FLAG_Prog_Index = PROG_INDEX_MMAddr Then
 
-            ' The mbc81 constants have the same values as the mbc87 ones: MBC_S_GENPURP,
-            ' MBC_S_GENPURP + 1 and "0A". The same registers are therefore addressed.
-            addr_h = MBC_81_MM_H
-            addr_l = MBC_81_MM_L
-            addr_ptr = EE_81_MMAddr
+            addr_h = MBC_87_MM_H
+            addr_l = MBC_87_MM_L
+            addr_ptr = EE_87_MMAddr
             mbc87_tabpage_aktivieren()
 
             ' This needs MMAddr as "&h" plus four hex digits, as set by mbc87_tabpage_AddrSet.
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc87.MMAddr, 3, 2)
-            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_81_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc87.MMAddr, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_87_MM_H) = Mid(ModulGlobal(AktTyp, AktNr).mbc87.MMAddr, 3, 2)
+            ModulGlobal(AktTyp, AktNr).SYS_ARRAY(MBC_87_MM_L) = Right(ModulGlobal(AktTyp, AktNr).mbc87.MMAddr, 2)
 
         End If
 
