@@ -457,11 +457,11 @@ Partial Public Class frmMain
 
         ' DateString has the form mm-dd-yyyy, so the left part is the month and the middle part
         ' the day. The name therefore comes out as yyyy-mm-dd.
-        tt = Strings.Left(DateString, 2)
-        mm = Mid(DateString, 4, 2)
+        mm = Strings.Left(DateString, 2)
+        tt = Mid(DateString, 4, 2)
         jj = Strings.Right(DateString, 4)
 
-        COMPfad = ActPath & "\" & jj & "-" & tt & "-" & mm & " - "
+        COMPfad = ActPath & "\" & jj & "-" & mm & "-" & tt & " - "
         Zeit = TimeOfDay
         COMPfad &= Zeit
 
