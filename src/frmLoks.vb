@@ -8,7 +8,7 @@ Public Class frmLoks
         CType(frmMain, Form).Enabled = False
         Me.nud_lok_nr.Value = 1
 
-        If definitionen.AktTyp = 10 Then
+        If definitionen.AktTyp = TypNr_mbc89 Then
             ' The line above raises no ValueChanged (the designer set 1). A new instance read loco 1
             ' when its designer code raised the Minimum (its timer runs); the one made at the start,
             ' whose timer frmMain_Load stopped, did not: read it here.

@@ -172,7 +172,7 @@ Partial Public Class frmMain
                             AktGuiD = Strings.Left(AktGuiD, 8)
                             ' The address is taken before the count is incremented. With no
                             ' modules yet, type 1 gets "01" and other types get "00".
-                            If NeuTyp = 1 Then  '1. MM hat Adresse 00 + 01 (Broadcast für andere MBC Module)
+                            If NeuTyp = TypNr_mbc80 Then  '1. MM hat Adresse 00 + 01 (Broadcast für andere MBC Module)
                                 M_Num = FormHEX("0", 2, AktKanal + 1)
                             Else
                                 M_Num = FormHEX("0", 2, AktKanal)
@@ -215,7 +215,7 @@ Partial Public Class frmMain
                     M_Buf = Strings.Left(MsgNeuanmeldekanal, 30)
                     ' The reply address must match the one appended to the GUID. For example, the
                     ' second module of type 2 answers with "01".
-                    If NeuTyp = 1 Then  '1. MM hat Adresse 00 + 01 (Broadcast für andere MBC Module)
+                    If NeuTyp = TypNr_mbc80 Then  '1. MM hat Adresse 00 + 01 (Broadcast für andere MBC Module)
                         M_Num = FormHEX("0", 2, NeuNr)
                     Else
                         M_Num = FormHEX("0", 2, NeuNr - 1)

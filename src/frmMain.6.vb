@@ -101,19 +101,19 @@ Partial Public Class frmMain
         ' control enabled with no page.
         If (show = True) Then
             tab_Module.Enabled = True
-            If (AktTyp = 1) Then tab_Module.TabPages.Add(tab_mbc80)
-            If (AktTyp = 2) Then tab_Module.TabPages.Add(tab_mbc81)
-            If (AktTyp = 3) Then tab_Module.TabPages.Add(tab_mbc82)
-            If (AktTyp = 4) Then tab_Module.TabPages.Add(tab_mbc83)
-            If (AktTyp = 5) Then tab_Module.TabPages.Add(tab_mbc84)
-            If (AktTyp = 6) Then tab_Module.TabPages.Add(tab_mbc85)
-            If (AktTyp = 7) Then tab_Module.TabPages.Add(tab_mbc86)
-            If (AktTyp = 8) Then tab_Module.TabPages.Add(tab_mbc87)
-            If (AktTyp = 9) Then tab_Module.TabPages.Add(tab_mbc88)
-            If (AktTyp = 10) Then tab_Module.TabPages.Add(tab_mbc89)
-            If (AktTyp = 11) Then tab_Module.TabPages.Add(tab_mbc90)
-            If (AktTyp = 12) Then tab_Module.TabPages.Add(tab_mbc91)
-            If (AktTyp = 13) Then tab_Module.TabPages.Add(tab_mbc92)
+            If (AktTyp = TypNr_mbc80) Then tab_Module.TabPages.Add(tab_mbc80)
+            If (AktTyp = TypNr_mbc81) Then tab_Module.TabPages.Add(tab_mbc81)
+            If (AktTyp = TypNr_mbc82) Then tab_Module.TabPages.Add(tab_mbc82)
+            If (AktTyp = TypNr_mbc83) Then tab_Module.TabPages.Add(tab_mbc83)
+            If (AktTyp = TypNr_mbc84) Then tab_Module.TabPages.Add(tab_mbc84)
+            If (AktTyp = TypNr_mbc85) Then tab_Module.TabPages.Add(tab_mbc85)
+            If (AktTyp = TypNr_mbc86) Then tab_Module.TabPages.Add(tab_mbc86)
+            If (AktTyp = TypNr_mbc87) Then tab_Module.TabPages.Add(tab_mbc87)
+            If (AktTyp = TypNr_mbc88) Then tab_Module.TabPages.Add(tab_mbc88)
+            If (AktTyp = TypNr_mbc89) Then tab_Module.TabPages.Add(tab_mbc89)
+            If (AktTyp = TypNr_mbc90) Then tab_Module.TabPages.Add(tab_mbc90)
+            If (AktTyp = TypNr_mbc91) Then tab_Module.TabPages.Add(tab_mbc91)
+            If (AktTyp = TypNr_mbc92) Then tab_Module.TabPages.Add(tab_mbc92)
         End If
     End Sub
 
