@@ -5,7 +5,7 @@ Public Class frmLoks
     ''' </summary>
     Private Sub frmLoks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Sperre für frmMain setzen
-        CType(frmMain, Form).Enabled = False
+        frmMain.Enabled = False
         Me.nud_lok_nr.Value = 1
 
         If definitionen.AktTyp = TypNr_mbc89 Then
@@ -19,7 +19,7 @@ Public Class frmLoks
 
     Private Sub frmLoks_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'Sperre für frmMain entfernen
-        CType(frmMain, Form).Enabled = True
+        frmMain.Enabled = True
 
     End Sub
 
