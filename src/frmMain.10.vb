@@ -263,7 +263,7 @@ Partial Public Class frmMain
                         FLAG_Write_IO = False
                         COMMsgSend(MsgIOEEPROM & IOEEPROM)
                         FLAG_Write_Program = True
-                        stp_Refresh.Text = Sprachen(1, 6)
+                        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_update_ready)
                         spb_Refresh.Value = 0
                         spb_Refresh.Enabled = False
                         ' Only the mbc-80's Bluetooth name and password end here, without "<W> 00" and read-back.
@@ -305,7 +305,7 @@ Partial Public Class frmMain
                     If Databyte > IOMax Then
                         FLAG_Read_IO = False
                         COMMsgSend(MsgIOAct & "01 FF " & MBC_READ_Msg & " 00")  'Upgrade/Read/Refresh Stop
-                        stp_Refresh.Text = Sprachen(1, 7)
+                        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_ready)
                         spb_Refresh.Value = 0
                         spb_Refresh.Enabled = False
                         COMRefreshComplete()

@@ -59,8 +59,8 @@ Partial Public Class frmMain
         FLAG_Write_Program = False
         FLAG_Write_Refresh = False
 
-        stp_Refresh.Text = Sprachen(1, 8)
-        stp_Alive.Text = Sprachen(1, 14)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_update_start)
+        stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
         spb_Refresh.Enabled = True
         spb_Refresh.Value = 0
         ' Ten steps are added to the index span. Start 0 and stop 99 give a maximum of 109.
@@ -75,7 +75,7 @@ Partial Public Class frmMain
     End Sub
     Public Sub COMUpdateStop()
 
-        stp_Refresh.Text = Sprachen(1, 9)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_update_stop)
         spb_Refresh.Enabled = False
         spb_Refresh.Value = 0
         FLAG_Read_IO = False
@@ -222,7 +222,7 @@ Partial Public Class frmMain
 
             Register_Modul_Buttons_Enable(False, True, False, False, False, False)
 
-            btn_ControlVerwerfen.Text = Sprachen(1, 33)
+            btn_ControlVerwerfen.Text = Sprachen(i_Mainfrm, i_btn_ControlVerwerfen_Stop)
 
             MsgBox(Sprachen(22, 1) & ":  " & "'" & ModulGlobal(AktTyp, AktNr).ModulBezeichner & "' " & Sprachen(22, 2) & "." & vbCr & vbCr & Sprachen(22, 3) & ".", , Sprachen(22, 4))
             ' The stop index covers the two page-number slots plus MBC_BOOT_PGSZ data slots. That
@@ -259,13 +259,13 @@ Partial Public Class frmMain
             ' Only page 0 resets the bar, so progress adds up over pages 0 to UpgradePageMax. With
             ' 3 data pages and a page size of 4, the maximum is 6 × 4 = 24.
             spb_Refresh.Maximum = (2 + MBC_BOOT_PGSZ) * (UpgradePageMax + 1)
-            stp_Refresh.Text = Sprachen(1, 10)
-            stp_Alive.Text = Sprachen(1, 14)
+            stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_upgrade_start)
+            stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
             spb_Refresh.Enabled = True
         End If
 
         ' Page 0 counts as a page, so the display runs from 1 to UpgradePageMax + 1.
-        stp_Upgrade.Text = Sprachen(1, 17) & " " & UpgradePage + 1 & " / " & UpgradePageMax + 1
+        stp_Upgrade.Text = Sprachen(i_Mainfrm, i_stp_Upgrade_Active) & " " & UpgradePage + 1 & " / " & UpgradePageMax + 1
 
         COMMsgSend(MsgUPRequest & ModulGlobal(AktTyp, AktNr).ModulMsgGUiD)
 
@@ -288,17 +288,17 @@ Partial Public Class frmMain
     End Sub
     Public Sub COMUpgradeStop()
 
-        stp_Refresh.Text = Sprachen(1, 11)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_upgrade_ready)
         spb_Refresh.Enabled = False
         spb_Refresh.Value = 0
-        stp_Upgrade.Text = Sprachen(1, 16)
+        stp_Upgrade.Text = Sprachen(i_Mainfrm, i_stp_Upgrade_None)
         FLAG_Upgrade_IO = False
         FLAG_Upgrade_Request = False
 
         Register_Modul_Edit_Enable(True)
         tv_Strukturbaum.Enabled = True
 
-        btn_ControlVerwerfen.Text = Sprachen(1, 32)
+        btn_ControlVerwerfen.Text = Sprachen(i_Mainfrm, i_btn_ControlVerwerfen)
         tm_Alive.Start()
         tm_Neu.Start()
     End Sub
@@ -316,8 +316,8 @@ Partial Public Class frmMain
         FLAG_Write_Refresh = False
         ' This flag is set True only at the end of COMRefreshComplete.
         FLAG_Refresh_Acomplished = False
-        stp_Refresh.Text = Sprachen(1, 12)
-        stp_Alive.Text = Sprachen(1, 14)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_start)
+        stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
         spb_Refresh.Enabled = True
         spb_Refresh.Value = 0
         spb_Refresh.Maximum = Stopindex - Startindex + 10
@@ -330,7 +330,7 @@ Partial Public Class frmMain
     End Sub
     Public Sub COMRefreshStop()
 
-        stp_Refresh.Text = Sprachen(1, 13)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh_stop)
         spb_Refresh.Enabled = False
         spb_Refresh.Value = 0
         FLAG_Read_IO = False
@@ -546,7 +546,7 @@ Partial Public Class frmMain
         rtb_MonitorReceived.Enabled = True
 
         stp_RS232.Text = "RS232: " & RS232Client.PortName & " - 8N1 -" & Str(RS232BaudRate)
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 55)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_lbl_MonitorNachrichtenherkunftRS)
 
         tm_Neu.Start()
         tm_Alive.Start()
@@ -594,8 +594,8 @@ Partial Public Class frmMain
         rtb_MonitorReceived.Enabled = False
 
 
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 2)
-        stp_RS232.Text = "RS232: " & Sprachen(1, 2)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_None)
+        stp_RS232.Text = "RS232: " & Sprachen(i_Mainfrm, i_None)
 
     End Sub
 

@@ -68,7 +68,7 @@ Partial Public Class frmMain
         ts_MenuVerbindungEinstellen.Enabled = False
         rtb_MonitorReceived.Enabled = True
         stp_BT.Text = "BT: " & BTClient.PortName & " - 8N1 - " & BTBaudRate
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 56)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_lbl_MonitorNachrichtenherkunftBT)
         tm_Neu.Start()
         tm_Alive.Start()
 
@@ -101,8 +101,8 @@ Partial Public Class frmMain
         ts_MenuVerbindungBluetoothTrennen.Enabled = False
         ts_MenuVerbindungEinstellen.Enabled = True
         rtb_MonitorReceived.Enabled = False
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 54)
-        stp_BT.Text = "BT: " & Sprachen(1, 2)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_lbl_MonitorNachrichtenherkunft)
+        stp_BT.Text = "BT: " & Sprachen(i_Mainfrm, i_None)
     End Sub
 
     Private Sub ReceiveMessagesBT()
@@ -134,7 +134,7 @@ Partial Public Class frmMain
     End Sub
     Sub TCPOeffnen()
 
-        stp_TCP.Text = "TCP: " & Sprachen(1, 3)
+        stp_TCP.Text = "TCP: " & Sprachen(i_Mainfrm, i_stp_TCP_Connect)
         ' Repaints now so the status text shows before Connect blocks the UI thread.
         Me.Refresh()
 
@@ -157,7 +157,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(Sprachen(19, 5) & vbCr & vbCr & String.Format("Error: {0}", ex.Message), MsgBoxStyle.OkOnly, Sprachen(19, 1))
-            stp_TCP.Text = "TCP: " & Sprachen(1, 2)
+            stp_TCP.Text = "TCP: " & Sprachen(i_Mainfrm, i_None)
             Exit Sub
 
         End Try
@@ -179,7 +179,7 @@ Partial Public Class frmMain
         ts_MenuVerbindungTCPTrennen.Enabled = True
         ts_MenuVerbindungEinstellen.Enabled = False
         rtb_MonitorReceived.Enabled = True
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 57)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_lbl_MonitorNachrichtenherkunftTCP)
         stp_TCP.Text = "TCP: IP-" & TCPIP & " RX-/TX-" & Format(TCPSocketNo, "#####")
         tm_Neu.Start()
         tm_Alive.Start()
@@ -188,7 +188,7 @@ Partial Public Class frmMain
 
     Sub TCPSchliessen()
         ' The status is set before Join, which can hold the UI thread for up to 4 seconds.
-        stp_TCP.Text = "TCP: " & Sprachen(1, 4)
+        stp_TCP.Text = "TCP: " & Sprachen(i_Mainfrm, i_stp_TCP_Disconnect)
         TCPThreadIsActive = False
         TCPThreadReceive.Join(4 * 1000)
         If TCPThreadReceive.ThreadState = ThreadState.Running Then TCPThreadReceive.Abort()
@@ -211,9 +211,9 @@ Partial Public Class frmMain
         ts_MenuVerbindungTCPVerbinden.Enabled = True
         ts_MenuVerbindungTCPTrennen.Enabled = False
         ts_MenuVerbindungEinstellen.Enabled = True
-        stp_TCP.Text = "TCP: " & Sprachen(1, 2)
+        stp_TCP.Text = "TCP: " & Sprachen(i_Mainfrm, i_None)
         rtb_MonitorReceived.Enabled = False
-        lbl_MonitorNachrichtenherkunft.Text = Sprachen(1, 54)
+        lbl_MonitorNachrichtenherkunft.Text = Sprachen(i_Mainfrm, i_lbl_MonitorNachrichtenherkunft)
     End Sub
 
 

@@ -99,7 +99,7 @@ Partial Public Class frmMain
 
         ' TCP waits up to 4 s and aborts only if the thread is still running.
         If TCPThreadIsActive = True Then
-            stp_TCP.Text = "TCP: " + Sprachen(1, 4)
+            stp_TCP.Text = "TCP: " + Sprachen(i_Mainfrm, i_stp_TCP_Disconnect)
             TCPThreadIsActive = False
 
             TCPThreadReceive.Join(4000)
@@ -225,7 +225,7 @@ Partial Public Class frmMain
     Private Sub Timer_Alive_Init()
         tm_Alive.Stop()
         tm_Alive.Interval = 2000
-        stp_Alive.Text = Sprachen(1, 14)
+        stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
     End Sub
     Private Sub Timer_Alive_Tick(sender As Object, e As EventArgs) Handles tm_Alive.Tick
         ' Statics keep the poll position between ticks. Static_Lp_1/2 is the module asked on the
@@ -316,12 +316,12 @@ Partial Public Class frmMain
 
             COMMsgSend(MsgAlive & ModulAKT.ModulMsgGUiD)
 
-            stp_Alive.Text = Sprachen(1, 15) & " " & ModulAKT.ModulBezeichner & "/" & ModulAKT.ModulName
+            stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_Active) & " " & ModulAKT.ModulBezeichner & "/" & ModulAKT.ModulName
 
         Else
             tm_Alive.Interval = 1000
             tm_Alive.Start()
-            stp_Alive.Text = Sprachen(1, 14)
+            stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
         End If
 
     End Sub

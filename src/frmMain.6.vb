@@ -25,7 +25,7 @@ Partial Public Class frmMain
         Register_Modul_Werte_Show(False)
         Register_Modul_Buttons_Enable(False, False, False, False, False, False)
         rtb_MonitorReceived.Enabled = False
-        lbl_MonitorNachrichtenherkunft.Text = Sprache.Sprachen(1, 2)
+        lbl_MonitorNachrichtenherkunft.Text = Sprache.Sprachen(i_Mainfrm, i_None)
 
         'Bilder für Register ManagerModul einlesen   
         '------------------------------------------

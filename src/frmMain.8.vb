@@ -117,13 +117,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Statusleiste_Init()
-        stp_RS232.Text = "RS232: " & Sprachen(1, 2)
-        stp_BT.Text = "BT: " & Sprachen(1, 2)
-        stp_Refresh.Text = Sprachen(1, 5)
-        stp_Upgrade.Text = Sprachen(1, 16)
+        stp_RS232.Text = "RS232: " & Sprachen(i_Mainfrm, i_None)
+        stp_BT.Text = "BT: " & Sprachen(i_Mainfrm, i_None)
+        stp_Refresh.Text = Sprachen(i_Mainfrm, i_stp_Refresh)
+        stp_Upgrade.Text = Sprachen(i_Mainfrm, i_stp_Upgrade_None)
         spb_Refresh.Value = 0
         spb_Refresh.Enabled = False
-        stp_Alive.Text = Sprachen(1, 14)
+        stp_Alive.Text = Sprachen(i_Mainfrm, i_stp_Alive_None)
     End Sub
 
     Private Sub Menue_Init()

@@ -262,8 +262,8 @@ Partial Public Class frmMain
 
         COMGetPlugged = ""
 
-        If Plugged = "00" Then COMGetPlugged = Sprache.Sprachen(1, 68)
-        If Plugged = "01" Then COMGetPlugged = Sprache.Sprachen(1, 69)
+        If Plugged = "00" Then COMGetPlugged = Sprache.Sprachen(i_Mainfrm, i_COMGetPlugged_1)
+        If Plugged = "01" Then COMGetPlugged = Sprache.Sprachen(i_Mainfrm, i_COMGetPlugged_2)
 
     End Function
 
