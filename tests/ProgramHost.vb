@@ -79,6 +79,14 @@ Public NotInheritable Class ProgramHost
             End If
             Thread.Sleep(50)
         Loop
+        ' A receive thread that outlives its program would go on with the next program's link (its
+        ' flag and stream are module fields): it ends with its program.
+        For Each Receiver As Thread In {RS232ThreadReceive, BTThreadReceive, TCPThreadReceive}
+            If Receiver IsNot Nothing AndAlso Receiver.IsAlive Then
+                Receiver.Abort()
+                Receiver.Join(5000)
+            End If
+        Next
         Main = Nothing
     End Sub
 
