@@ -27,7 +27,7 @@ Partial Public Class frmMain
                     MessageRX = RS232Client.ReadLine() 'ReadLine is blocking uneil the string is terminated with 13+10 CR+LF
                     For iCount = 1 To Len(MessageRX) Step 40   'checking, that message is all there
                         ' Lines of 37 characters or fewer are dropped.
-                        If Len(MessageRX) > 37 And Mid(MessageRX, iCount * 40 - 4, 1) = " " Then
+                        If Len(MessageRX) > 37 And Mid(MessageRX, iCount + 35, 1) = " " Then
                             COMMsgReceived(Mid(MessageRX, iCount, 38))
                         End If
                     Next
@@ -218,10 +218,11 @@ Partial Public Class frmMain
 
 
     ''' <summary>
-    ''' Runs on its own thread; each pass reads a fixed 13-byte block and passes it on as hex text.
+    ''' Runs on its own thread; each pass reads a 13-byte block and passes it on as hex text. It
+    ''' ends when the peer closes the link or a read fails; the next send then reports it.
     ''' </summary>
     Private Sub TCPReceiveMessages()
-        Dim AnzahlBytesGelesen As Integer
+        Dim AnzahlBytesGelesen, Gelesen As Integer
         Dim EmpfangeneMeldung As String
         ' Holds 14 bytes; only indices 0 to 12 are filled and used.
         Dim messagestream(13) As Byte
@@ -231,7 +232,13 @@ Partial Public Class frmMain
         Do While TCPThreadIsActive
             Try
                 If TCPstream.CanRead Then
-                    TCPstream.Read(messagestream, 0, 13)    'Read incoming message
+                    ' A read may return part of a message, and 0 once the peer has closed.
+                    AnzahlBytesGelesen = 0
+                    Do
+                        Gelesen = TCPstream.Read(messagestream, AnzahlBytesGelesen, 13 - AnzahlBytesGelesen)    'Read incoming message
+                        AnzahlBytesGelesen += Gelesen
+                    Loop Until Gelesen = 0 Or AnzahlBytesGelesen = 13
+                    If Gelesen = 0 Then Exit Do
 
                     EmpfangeneMeldung = ""
                     ' With two hex digits per byte this gives 13*2 + 12 spaces = 38 characters,
@@ -243,7 +250,7 @@ Partial Public Class frmMain
                     COMMsgReceived(EmpfangeneMeldung)
                 End If
             Catch
-
+                Exit Do
             End Try
         Loop
     End Sub

@@ -87,6 +87,20 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub Rs232PassesOnEachMessageOfALine()
+        ProgramHost.Start()
+        Einstellen(ProgramEnd, "-")
+        ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungRS232Verbinden.PerformClick())
+        Using Cable As New FileStream(StandInEnd, FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+            Dim Line As Byte() = System.Text.Encoding.ASCII.GetBytes("00 30 03 00 08 01 02 03 04 05 06 07 08  00 30 03 00 08 11 12 13 14 15 16 17 18" & vbLf)
+            Cable.Write(Line, 0, Line.Length)
+        End Using
+        Assert.True(ProgramHost.WaitFor(Function() ProgramHost.Main.rtb_MonitorReceived.Text.Contains(" R PRIO: 00 ID: 30 HASH: 0300 DLC: 8 DATEN: 11 12 13 14 15 16 17 18")))
+        Assert.Contains(" R PRIO: 00 ID: 30 HASH: 0300 DLC: 8 DATEN: 01 02 03 04 05 06 07 08", ProgramHost.Ui(Function() ProgramHost.Main.rtb_MonitorReceived.Text))
+        ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungRS232Trennen.PerformClick())
+    End Sub
+
+    <Fact>
     Public Sub APortThatCannotBeOpenedLeavesTheMenusAsTheyWere()
         ProgramHost.Start()
         Einstellen(ProgramEnd & "-missing", "-")

@@ -1,3 +1,5 @@
+Imports System.Net
+Imports System.Net.Sockets
 Imports FENVEZO
 
 Public Class VerbindungTests
@@ -48,5 +50,38 @@ Public Class VerbindungTests
             Assert.False(TCPThreadIsActive)
             Assert.True(ProgramHost.Ui(Function() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.Enabled))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFrameInPiecesIsOneMessageAndALinkThePeerClosesIsReported()
+        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+        Listener.Start()
+        ProgramHost.Start()
+        ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuVerbindungEinstellen.PerformClick())
+        Dim Init As frmInit = ProgramHost.Dialog(Of frmInit)()
+        ProgramHost.Ui(Sub()
+                           Init.txtMBCIP.Text = "127.0.0.1"
+                           Init.txtMBCTXPort.Text = CStr(CType(Listener.LocalEndpoint, IPEndPoint).Port)
+                           Init.btnOk.PerformClick()
+                       End Sub)
+        ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.PerformClick())
+        ProgramHost.Ui(Sub() ProgramHost.Main.tm_Neu.Interval = 1000)
+        Dim Received As Func(Of Integer) = Function() ProgramHost.Ui(Function() Split(ProgramHost.Main.rtb_MonitorReceived.Text, " R PRIO").Length - 1)
+        Using Peer As TcpClient = Listener.AcceptTcpClient()
+            Dim Frame As Byte() = {0, &H30, 3, 0, 8, 1, 2, 3, 4, 5, 6, 7, 8}
+            Peer.GetStream().Write(Frame, 0, 6)
+            Thread.Sleep(500)
+            Peer.GetStream().Write(Frame, 6, 7)
+            Assert.True(ProgramHost.WaitFor(Function() ProgramHost.Main.rtb_MonitorReceived.Text.Contains(" R PRIO: 00 ID: 30 HASH: 0300 DLC: 8 DATEN: 01 02 03 04 05 06 07 08")))
+            ' The peer sends no more: nothing else is reported as received.
+            Peer.Client.Shutdown(SocketShutdown.Send)
+            Thread.Sleep(2000)
+            Assert.Equal(1, Received())
+        End Using
+        ' Closed by the peer: the next send fails and the user is told.
+        Assert.Contains(Sprachen(19, 2), ProgramHost.Answer(DialogResult.OK, 30))
+        Assert.False(TCPThreadIsActive)
+        Assert.Equal(1, Received())
+        Listener.Stop()
     End Sub
 End Class
