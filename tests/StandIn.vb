@@ -72,13 +72,18 @@ Public Class StandIn
         End Try
     End Sub
 
-    ''' <summary>Verbindung > Einstellen with 127.0.0.1 and this port, then TCP > Verbinden; scans every second.</summary>
+    ''' <summary>Verbindung > Einstellen with 127.0.0.1 and this stand-in's port, then TCP > Verbinden; scans every second.</summary>
     Public Sub ConnectTcp()
+        ConnectTcp(Port)
+    End Sub
+
+    ''' <summary>Verbindung > Einstellen with 127.0.0.1 and port, then TCP > Verbinden; scans every second.</summary>
+    Public Shared Sub ConnectTcp(ByVal port As Integer)
         ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuVerbindungEinstellen.PerformClick())
         Dim Init As FENVEZO.frmInit = ProgramHost.Dialog(Of FENVEZO.frmInit)()
         ProgramHost.Ui(Sub()
                            Init.txtMBCIP.Text = "127.0.0.1"
-                           Init.txtMBCTXPort.Text = CStr(Port)
+                           Init.txtMBCTXPort.Text = CStr(port)
                            Init.btnOk.PerformClick()
                        End Sub)
         ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.PerformClick())

@@ -57,15 +57,7 @@ Public Class VerbindungTests
         Dim Listener As New TcpListener(IPAddress.Loopback, 0)
         Listener.Start()
         ProgramHost.Start()
-        ProgramHost.Post(Sub() ProgramHost.Main.ts_MenuVerbindungEinstellen.PerformClick())
-        Dim Init As frmInit = ProgramHost.Dialog(Of frmInit)()
-        ProgramHost.Ui(Sub()
-                           Init.txtMBCIP.Text = "127.0.0.1"
-                           Init.txtMBCTXPort.Text = CStr(CType(Listener.LocalEndpoint, IPEndPoint).Port)
-                           Init.btnOk.PerformClick()
-                       End Sub)
-        ProgramHost.Ui(Sub() ProgramHost.Main.ts_MenuVerbindungTCPVerbinden.PerformClick())
-        ProgramHost.Ui(Sub() ProgramHost.Main.tm_Neu.Interval = 1000)
+        StandIn.ConnectTcp(CType(Listener.LocalEndpoint, IPEndPoint).Port)
         Dim Received As Func(Of Integer) = Function() ProgramHost.Ui(Function() Split(ProgramHost.Main.rtb_MonitorReceived.Text, " R PRIO").Length - 1)
         Using Peer As TcpClient = Listener.AcceptTcpClient()
             Dim Frame As Byte() = {0, &H30, 3, 0, 8, 1, 2, 3, 4, 5, 6, 7, 8}
