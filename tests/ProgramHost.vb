@@ -79,6 +79,13 @@ Public NotInheritable Class ProgramHost
             End If
             Thread.Sleep(50)
         Loop
+        ' Under Mono the message loop may miss the end of its closed main window and run on without it;
+        ' it would take the X events of the next program's window, whose scrolling then waits for them
+        ' forever. It ends here.
+        If UiThread.IsAlive Then
+            UiThread.Abort()
+            UiThread.Join(5000)
+        End If
         ' A receive thread that outlives its program would go on with the next program's link (its
         ' flag and stream are module fields): it ends with its program.
         For Each Receiver As Thread In {RS232ThreadReceive, BTThreadReceive, TCPThreadReceive}
